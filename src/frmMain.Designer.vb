@@ -1,0 +1,50 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents mnuCopyTemplate As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuTemplateMain As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuAddTitlesToLinks As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuAddAltToImages As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents tbar As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuReplace As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuTidyMeta As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuCSSFiles As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents pbarset As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuContentCreator As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuSettings As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuTools As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHelpFile As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents pbarHelp As System.Windows.Forms.ToolStripSeparator
+    Public WithEvents mnuYgenSite As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuLorbetoSite As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents MainMenu1 As System.Windows.Forms.MenuStrip
+    Public WithEvents txtPageTitle As System.Windows.Forms.TextBox
+    Public WithEvents chkRename As System.Windows.Forms.CheckBox
+    Public WithEvents cmdSetKwd As System.Windows.Forms.Button
+    Public WithEvents cmdClearExt As System.Windows.Forms.Button
+    Public WithEvents cmdSetExt As System.Windows.Forms.Button
+    Public WithEvents txtExt As System.Windows.Forms.TextBox
+    Public WithEvents cmdSuggest As System.Windows.Forms.Button
+    Public WithEvents txtSuggested As System.Windows.Forms.TextBox
+    Public WithEvents txtKeywords As System.Windows.Forms.TextBox
+    Public WithEvents txtDesc As System.Windows.Forms.TextBox
+    Public WithEvents TimerUpdate As System.Windows.Forms.Timer
+    Public WithEvents txtProjTitle As System.Windows.Forms.TextBox
+    Public WithEvents cmdPreview As System.Windows.Forms.Button
+    Public WithEvents Timer1 As System.Windows.Forms.Timer
+    Public WithEvents cmdUploadAll As System.Windows.Forms.Button
+    Public WithEvents cmdUploadSel As System.Windows.Forms.Button
+    Public WithEvents cmdCopyRenum As System.Windows.Forms.Button
+    Public WithEvents cmdGenAll As System.Windows.Forms.Button
+    Public WithEvents cmdExit As System.Windows.Forms.Button
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents Label8 As System.Windows.Forms.Label
+    Public WithEvents Label7 As System.Windows.Forms.Label
+    Public WithEvents _Label3_1 As System.Windows.Forms.Label
+    Public WithEvents _Label3_0 As System.Windows.Forms.Label
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents Label1 As System.Windows.Forms.Label
+End Class

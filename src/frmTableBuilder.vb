@@ -1,0 +1,60 @@
+Friend Class frmTableBuilder
+    Inherits System.Windows.Forms.Form
+
+    Public Cancelled As Boolean
+    Public TableString As String
+
+    Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
+        ' Hidden rather than closed, so the caller can still read Cancelled and TableString.
+        Me.Hide()
+        Application.DoEvents()
+    End Sub
+
+    Private Sub cmdOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdOK.Click
+
+        Cancelled = False
+
+        Call BuildTableString()
+
+        Me.Hide()
+        Application.DoEvents()
+    End Sub
+
+    Private Sub frmTableBuilder_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        Me.Icon = My.Resources.yGen_16
+        Me.Text = "Table Builder"
+        ' Starts as cancelled so that Cancel or closing the window leaves it True; only OK clears
+        ' it.
+        Cancelled = True
+    End Sub
+
+    Private Sub BuildTableString()
+        Dim strTableCreate As String
+        Dim strTableFinish As String
+        Dim lngC As Short
+        Dim lngR As Short
+
+        strTableCreate = "<table " & txtTableSettings.Text & ">" & vbCrLf
+        ' Counts come from the read-only boxes the sliders fill, minimum 1. For 2 rows and 3
+        ' columns this gives two tr blocks of three td cells each.
+        For lngR = 1 To CShort(Val(txtRows.Text))
+            TableString = TableString & "<tr>" & vbCrLf
+            For lngC = 1 To CShort(Val(txtCols.Text))
+                TableString = TableString & "<td " & Trim(txtCellFormat.Text) & ">Cell</td>" & vbCrLf
+            Next lngC
+            TableString = TableString & "</tr>" & vbCrLf
+        Next lngR
+        strTableFinish = "</table>" & vbCrLf
+
+        TableString = strTableCreate & TableString & strTableFinish
+
+    End Sub
+
+    Private Sub TrackBarRows_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrackBarRows.Scroll
+        txtRows.Text = CStr(TrackBarRows.Value)
+    End Sub
+
+    Private Sub TrackBarCols_Scroll(ByVal sender As Object, ByVal e As EventArgs) Handles TrackBarCols.Scroll
+        txtCols.Text = CStr(TrackBarCols.Value)
+    End Sub
+End Class
