@@ -484,9 +484,9 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         ' next page. They do carry into that page's includes.
         cVars.Clear()
         Try
-            ' Everything after "\Templates\" is the relative path: C:\Site\Templates\blog\a.tpl
-            ' gives blog\a.tpl.
-            Dim st As Integer = InStr(TemplateFilename, "\Templates")
+            ' Everything after the separator and "Templates" is the relative path:
+            ' C:\Site\Templates\blog\a.tpl gives blog\a.tpl.
+            Dim st As Integer = InStr(TemplateFilename, IO.Path.DirectorySeparatorChar & "Templates")
             st += Len("\Templates")
 
             strOutFile = cGen.BuildWebFilename(Mid(TemplateFilename, st + 1))
@@ -586,13 +586,13 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
 
         colGlobals.Clear()
 
-        arr = Split(strTemp, vbCrLf)
+        arr = Split(Replace(strTemp, vbCr, ""), vbLf)
 
         For Each ln In arr
             strX = ln.Trim
             If strX <> "" And ln.Contains(",") Then
 
-                ' The limit of 2 keeps commas inside the value. Only CRLF ends a line. Collection
+                ' The limit of 2 keeps commas inside the value. A line ends at LF or CRLF. Collection
                 ' keys ignore case, so a later line for the same name replaces the earlier one.
                 arr2 = Split(ln, ",", 2, vbBinaryCompare)
 

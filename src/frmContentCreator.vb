@@ -11,7 +11,7 @@ Partial Friend Class frmContentCreator
     Private SuppressChange As Boolean
     Private CurrentCCNumber As Short
 
-    Private Sub cmdChooseTags_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdChooseTags_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdChooseTags.Click
         Dim NewTags As New frmPickTags()
         NewTags.ShowDialog()
         If txtTags.Text <> "" Then
@@ -45,7 +45,7 @@ Partial Friend Class frmContentCreator
             ' Empty pieces are skipped, including the single empty piece that Split returns for an
             ' empty tag box.
             If t <> "" Then
-                cProject.DeleteFromSetByValue("TAGS_", t)
+                cProject.DeleteFromSetByValue("TAGS", t)
                 cProject.AddToSet("TAGS", t)
             End If
         Next
@@ -87,7 +87,7 @@ Partial Friend Class frmContentCreator
         cProject.SaveSettings(modConst.ProjectFile)
     End Sub
 
-    Private Sub cmdNow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdNow_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdNow.Click
         ' Two-digit day, full month name, then a comma and a four-digit year.
         txtDate.Text = VB.Format(VB.Now, "dd MMMM, yyyy")
     End Sub
@@ -179,11 +179,11 @@ Partial Friend Class frmContentCreator
             cProject.AddToSet("CC" & CCNumber & "_TAGS", ListView1.Items(i).SubItems(3).Text)
             cProject.AddToSet("CC" & CCNumber & "_COUNT", ListView1.Items(i).SubItems(4).Text)
         Next
-        cProject.sSet("CC" & CCNumber & "Number", txtNumber)
-        cProject.sSet("CC" & CCNumber & "Prefix", txtPrefix)
-        cProject.sSet("CC" & CCNumber & "SourceTemplate", txtSourceTemplate)
-        cProject.sSet("CC" & CCNumber & "Include1", txtSourceInclude)
-        cProject.sSet("CC" & CCNumber & "Include2", txtSourceInclude2)
+        cProject.sSet("CC" & CCNumber & "Number", txtNumber.Text)
+        cProject.sSet("CC" & CCNumber & "Prefix", txtPrefix.Text)
+        cProject.sSet("CC" & CCNumber & "SourceTemplate", txtSourceTemplate.Text)
+        cProject.sSet("CC" & CCNumber & "Include1", txtSourceInclude.Text)
+        cProject.sSet("CC" & CCNumber & "Include2", txtSourceInclude2.Text)
         Exit Sub
 perr:
         Call cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)

@@ -619,7 +619,7 @@ L0:
 
     End Sub
 
-    Private Sub txtColour_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtColour_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbColour.Click
         Me.ColorDialog1.AllowFullOpen = True
         If ColorDialog1.ShowDialog() = DialogResult.OK Then
             Dim c As Color = ColorDialog1.Color

@@ -64,7 +64,7 @@ Partial Friend Class frmMain
 		Me.QuickstartGuideToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.pbarHelp = New System.Windows.Forms.ToolStripSeparator()
 		Me.mnuYgenSite = New System.Windows.Forms.ToolStripMenuItem()
-		Me.mnuSpacejockSite = New System.Windows.Forms.ToolStripMenuItem()
+		Me.mnuLorbetoSite = New System.Windows.Forms.ToolStripMenuItem()
 		Me.WhyFreeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
 		Me.txtPageTitle = New System.Windows.Forms.TextBox()
 		Me.txtExt = New System.Windows.Forms.TextBox()
@@ -510,7 +510,7 @@ Partial Friend Class frmMain
 		'
 		'mnuHelp
 		'
-		Me.mnuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAbout, Me.mnuHelpFile, Me.QuickstartGuideToolStripMenuItem, Me.pbarHelp, Me.mnuYgenSite, Me.mnuSpacejockSite, Me.WhyFreeToolStripMenuItem})
+		Me.mnuHelp.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAbout, Me.mnuHelpFile, Me.QuickstartGuideToolStripMenuItem, Me.pbarHelp, Me.mnuYgenSite, Me.mnuLorbetoSite, Me.WhyFreeToolStripMenuItem})
 		Me.mnuHelp.Name = "mnuHelp"
 		Me.mnuHelp.Size = New System.Drawing.Size(54, 25)
 		Me.mnuHelp.Text = "Help"
@@ -544,11 +544,11 @@ Partial Friend Class frmMain
 		Me.mnuYgenSite.Size = New System.Drawing.Size(215, 26)
 		Me.mnuYgenSite.Text = "yGen home page"
 		'
-		'mnuSpacejockSite
+		'mnuLorbetoSite
 		'
-		Me.mnuSpacejockSite.Name = "mnuSpacejockSite"
-		Me.mnuSpacejockSite.Size = New System.Drawing.Size(215, 26)
-		Me.mnuSpacejockSite.Text = "Tallbridge Works"
+		Me.mnuLorbetoSite.Name = "mnuLorbetoSite"
+		Me.mnuLorbetoSite.Size = New System.Drawing.Size(215, 26)
+		Me.mnuLorbetoSite.Text = "Tallbridge Works"
 		'
 		'WhyFreeToolStripMenuItem
 		'

@@ -164,9 +164,9 @@ eTrap:
         ' An empty filename means nothing was chosen, so nothing is uploaded.
         If Not sFilename = "" Then
             Call FileColl.Add(sFilename)
-            ' Any local path containing "images\" in any case goes to the remote images/ folder;
-            ' everything else goes to the root.
-            If InStr(1, sFilename, "images\", CompareMethod.Text) Then
+            ' Any local path containing "images" and the separator in any case goes to the remote
+            ' images/ folder; everything else goes to the root.
+            If InStr(1, sFilename, "images" & IO.Path.DirectorySeparatorChar, CompareMethod.Text) Then
                 Call DoUpload(FileColl, "images/", asAscii)
             Else
                 Call DoUpload(FileColl, "", asAscii)

@@ -32,8 +32,13 @@ Partial Friend Class frmPickTags
 
             Next Counter
         End If
+        Me.Close()
 
+    End Sub
 
+    Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
+        SelectedTags = ""
+        Me.Close()
     End Sub
 
     Private Sub frmPickTags_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -48,7 +53,7 @@ Partial Friend Class frmPickTags
         Dim s As String
 
         ' Tags are read from TAGS_1 up to the stored count. Blank entries are skipped.
-        For i = 1 To cProject.SetCount("TAGS_")
+        For i = 1 To cProject.SetCount("TAGS")
             s = cProject.RetrieveWithDefault("TAGS_" & i, "")
             If s <> "" Then List1.Items.Add(s)
         Next i

@@ -155,7 +155,7 @@ Friend Class frmReplace
           MsgBox("Wildcard cannot be first or last character in search string")
           Exit Sub
         ElseIf u > 0 Then
-          sAsterLeft = Left(s, u - 1)
+          sAsterLeft = Strings.Left(s, u - 1)
           sAsterRight = Mid(s, u + 1)
           If InStr(u + 1, s, "*") > 0 Then
             cSubs.NormalMouse()
@@ -169,7 +169,7 @@ Friend Class frmReplace
           MsgBox("Wildcard cannot be first or last character in replace string")
           Exit Sub
         ElseIf v > 0 Then
-          sNewAsterLeft = Left(t, v - 1)
+          sNewAsterLeft = Strings.Left(t, v - 1)
           sNewAsterRight = Mid(t, v + 1)
           If InStr(v + 1, t, "*") > 0 Then
             cSubs.NormalMouse()

@@ -1,0 +1,131 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Builds small projects in temporary folders, reaches the forms' private members, and answers
+''' the message boxes a job shows so that no test waits on one.
+''' </summary>
+Module TestSupport
+    Private Initialised As Boolean
+
+    ''' <summary>
+    ''' A fresh data folder (yGen.ini, log.txt) for the whole run, and the program's settings file.
+    ''' </summary>
+    Sub Init()
+        If Initialised Then Exit Sub
+        Initialised = True
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", NewFolder())
+        Datapath = SJVars.clsShared.cSpecialFolders.LocalAppFolderNoVersion()
+        SETTINGSFILE = Path.Combine(Datapath, "yGen.ini")
+    End Sub
+
+    Function NewFolder() As String
+        Dim d As String = Path.Combine(Path.GetTempPath(), "ygen2test", Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(d)
+        Return d
+    End Function
+
+    ''' <summary>
+    ''' A project file with Templates/ and Includes/ beside it: each pair is a relative path and
+    ''' its text. Returns the project file.
+    ''' </summary>
+    Function NewProject(ByVal Settings As String, ParamArray Files As String()) As String
+        Init()
+        Dim d As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(d, "Templates"))
+        Directory.CreateDirectory(Path.Combine(d, "Includes"))
+        For i As Integer = 0 To Files.Length - 1 Step 2
+            Dim f As String = Path.Combine(d, Files(i))
+            Directory.CreateDirectory(Path.GetDirectoryName(f))
+            File.WriteAllText(f, Files(i + 1))
+        Next
+        Dim p As String = Path.Combine(d, "site.ygen2")
+        File.WriteAllText(p, Settings)
+        Return p
+    End Function
+
+    Function ReadOut(ByVal ProjectFile As String, ByVal Name As String) As String
+        Return File.ReadAllText(Path.Combine(Path.GetDirectoryName(ProjectFile), Name))
+    End Function
+
+    ''' <summary>
+    ''' Opens the main window, loading ProjectFile as frmMain.LoadProject does.
+    ''' </summary>
+    Function OpenMain(Optional ByVal ProjectFile As String = "") As frmMain
+        Init()
+        SJVars.clsShared.cSettings.sSet("NoAutoCheck", True)
+        SJVars.clsShared.cSettings.SaveSettings(SETTINGSFILE)
+        Dim f As New frmMain
+        f.Show()
+        Application.DoEvents()
+        If ProjectFile <> "" Then
+            modConst.ProjectFile = ProjectFile
+            CallPrivate(f, "LoadProject")
+        End If
+        Return f
+    End Function
+
+    Function CallPrivate(ByVal Target As Object, ByVal Name As String, ParamArray Args As Object()) As Object
+        Dim m As MethodInfo = Target.GetType.GetMethod(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public)
+        Try
+            Return m.Invoke(Target, Args)
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Function
+
+    Function Field(ByVal Target As Object, ByVal Name As String) As Object
+        Return Target.GetType.GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Target)
+    End Function
+
+    Sub Click(ByVal Target As Object, ByVal Name As String)
+        CType(Field(Target, Name), Object).PerformClick()
+    End Sub
+
+    Sub SelectItems(ByVal Main As frmMain, ParamArray Names As String())
+        For Each item As ListViewItem In Main.ListView1.Items
+            item.Selected = Array.IndexOf(Names, item.Name) >= 0
+        Next
+        If Names.Length > 0 Then Main.ListView1.FocusedItem = Main.ListView1.Items(Names(0))
+    End Sub
+
+    ''' <summary>
+    ''' Runs Action; each message box or input box it opens is answered in turn by clicking the
+    ''' button named in Answers (or typing the text for an input box). Returns the texts shown.
+    ''' </summary>
+    Function Answering(ByVal Action As Action, ParamArray Answers As String()) As List(Of String)
+        Dim Shown As New List(Of String)
+        Dim Seen As New HashSet(Of Form)
+        Dim Timer As New Timer With {.Interval = 50}
+        AddHandler Timer.Tick,
+            Sub()
+                For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
+                    If Not frm.Modal OrElse Seen.Contains(frm) Then Continue For
+                    Seen.Add(frm)
+                    Dim Answer As String = If(Shown.Count < Answers.Length, Answers(Shown.Count), "OK")
+                    Shown.Add(frm.Text & ": " & String.Join(" ", AllControls(frm).Where(Function(c) TypeOf c Is Label).Select(Function(c) c.Text)) & MessageText(frm))
+                    Dim Box As TextBox = AllControls(frm).OfType(Of TextBox).FirstOrDefault
+                    If Box IsNot Nothing AndAlso Answer <> "Cancel" Then Box.Text = Answer : Answer = "OK"
+                    Dim b As Button = AllControls(frm).OfType(Of Button).FirstOrDefault(Function(x) x.Text.Replace("&", "") = Answer)
+                    If b IsNot Nothing Then b.PerformClick() Else frm.Close()
+                Next
+            End Sub
+        Timer.Start()
+        Try
+            Action()
+        Finally
+            Timer.Stop()
+        End Try
+        Return Shown
+    End Function
+
+    Private Function MessageText(ByVal frm As Form) As String
+        Dim f As FieldInfo = frm.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return If(f Is Nothing, "", CStr(f.GetValue(frm)))
+    End Function
+
+    Private Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+End Module
