@@ -105,9 +105,13 @@ Module TestSupport
                     Seen.Add(frm)
                     Dim Answer As String = If(Shown.Count < Answers.Length, Answers(Shown.Count), "OK")
                     Shown.Add(frm.Text & ": " & String.Join(" ", AllControls(frm).Where(Function(c) TypeOf c Is Label).Select(Function(c) c.Text)) & MessageText(frm))
-                    Dim Box As TextBox = AllControls(frm).OfType(Of TextBox).FirstOrDefault
-                    If Box IsNot Nothing AndAlso Answer <> "Cancel" Then Box.Text = Answer : Answer = "OK"
-                    Dim b As Button = AllControls(frm).OfType(Of Button).FirstOrDefault(Function(x) x.Text.Replace("&", "") = Answer)
+                    Dim Buttons = AllControls(frm).OfType(Of Button).ToList
+                    Dim Box As Control = AllControls(frm).FirstOrDefault(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown))
+                    If Box IsNot Nothing AndAlso Answer <> "Cancel" Then
+                        Box.Text = Answer
+                        Answer = Buttons.Select(Function(x) x.Text.Replace("&", "")).FirstOrDefault(Function(t) t = "OK" OrElse t = "Open" OrElse t = "Save")
+                    End If
+                    Dim b As Button = Buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = Answer)
                     If b IsNot Nothing Then b.PerformClick() Else frm.Close()
                 Next
             End Sub
