@@ -159,16 +159,24 @@ Namespace Lorbeto
         End Sub
 
         ' Starts a program, or opens a document, folder or address with the program the system
-        ' associates with it (under Mono that is xdg-open).
+        ' associates with it (here that is xdg-open).
         Public Sub RunFile(ByVal Filename As String, Optional ByVal WorkingFolder As String = "", Optional ByVal Arguments As String = "")
             Try
-                Dim psi As New ProcessStartInfo(Filename, Arguments)
-                psi.UseShellExecute = True
-                If WorkingFolder <> "" Then psi.WorkingDirectory = WorkingFolder
-                Process.Start(psi)
+                Try
+                    Start(Filename, Arguments, WorkingFolder)
+                Catch ex As ComponentModel.Win32Exception When Arguments = "" AndAlso (File.Exists(Filename) OrElse Directory.Exists(Filename) OrElse Filename.Contains("://"))
+                    Start("xdg-open", """" & Filename & """", WorkingFolder)
+                End Try
             Catch ex As Exception
                 SJVars.clsShared.cLog.AddAction("Could not run " & Filename & ": " & ex.Message)
             End Try
+        End Sub
+
+        Private Sub Start(ByVal Filename As String, ByVal Arguments As String, ByVal WorkingFolder As String)
+            Dim psi As New ProcessStartInfo(Filename, Arguments)
+            psi.UseShellExecute = True
+            If WorkingFolder <> "" Then psi.WorkingDirectory = WorkingFolder
+            Process.Start(psi)
         End Sub
     End Class
 End Namespace

@@ -8,6 +8,22 @@ Imports System.Reflection
 ''' </summary>
 Module TestSupport
     Private Initialised As Boolean
+    Public Opened As String
+
+    ''' <summary>
+    ''' What the desktop opener or the browser was asked to open since the last call.
+    ''' </summary>
+    Function OpenedFiles() As String
+        For i As Integer = 1 To 50
+            If File.Exists(Opened) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Threading.Thread.Sleep(200)
+        If Not File.Exists(Opened) Then Return ""
+        Dim s As String = File.ReadAllText(Opened)
+        File.Delete(Opened)
+        Return s
+    End Function
 
     ''' <summary>
     ''' A fresh data folder (yGen.ini, log.txt) for the whole run, and the program's settings file.
@@ -16,6 +32,14 @@ Module TestSupport
         If Initialised Then Exit Sub
         Initialised = True
         Environment.SetEnvironmentVariable("XDG_DATA_HOME", NewFolder())
+        ' Stand-ins for the desktop's opener and for Internet Explorer record what they are given.
+        Dim Bin As String = NewFolder()
+        Opened = Path.Combine(Bin, "opened.txt")
+        For Each Name As String In {"xdg-open", "Iexplore.exe"}
+            File.WriteAllText(Path.Combine(Bin, Name), "#!/bin/sh" & vbLf & "echo ""$0 $@"" >> '" & Opened & "'" & vbLf)
+            Process.Start("chmod", "+x """ & Path.Combine(Bin, Name) & """").WaitForExit()
+        Next
+        Environment.SetEnvironmentVariable("PATH", Bin & ":" & Environment.GetEnvironmentVariable("PATH"))
         Datapath = SJVars.clsShared.cSpecialFolders.LocalAppFolderNoVersion()
         SETTINGSFILE = Path.Combine(Datapath, "yGen.ini")
     End Sub
