@@ -71,7 +71,7 @@ Friend Class frmSettings
 		Dim Cancel As Boolean = eventArgs.Cancel
 		Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 		
-		If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
+		If UnloadMode = System.Windows.Forms.CloseReason.UserClosing And Me.Visible Then
 			Cancelled = True
 			Me.Hide()
 			System.Windows.Forms.Application.DoEvents()

@@ -28,7 +28,7 @@ Namespace Lorbeto
                 d.Title = Title
                 d.InitialDirectory = Folder
                 d.FileName = DefaultName
-                d.Filter = If(Filter = "", PatternFilter(Pattern), Filter)
+                d.Filter = If(Filter.Contains("|"), Filter, PatternFilter(Pattern))
                 Return If(d.ShowDialog = DialogResult.OK, d.FileName, "")
             End Using
         End Function

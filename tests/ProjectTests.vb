@@ -12,3 +12,32 @@ Public Class ProjectTests
         f.Dispose()
     End Sub
 End Class
+
+Public Class ProjectDialogTests
+    <Fact>
+    Sub NewProjectWithSettingsThenSaveAs()
+        Dim Folder As String = NewFolder()
+        Dim f As frmMain = OpenMain()
+        Dim Shown = Answering(Sub() f.mnuNewProject.PerformClick(), Path.Combine(Folder, "new.ygen2"),
+            New Action(Of Form)(Sub(s)
+                                    Dim Settings As Object = s
+                                    Settings.optHTM.Checked = True
+                                    Settings.txtFTPPassword.Text = "pw"
+                                    Settings.cmdOK.PerformClick()
+                                End Sub))
+        Assert.Equal(2, Shown.Count)
+        Assert.True(ProjectLoaded)
+        Dim Saved As String = File.ReadAllText(Path.Combine(Folder, "new.ygen2"))
+        Assert.Contains("Extension=.htm", Saved)
+        Assert.DoesNotContain("=pw", Saved)
+        Assert.True(Directory.Exists(Path.Combine(Folder, "Templates")))
+        Answering(Sub() f.mnuSaveProjectAs.PerformClick(), Path.Combine(Folder, "copy.ygen2"))
+        Assert.Equal(Path.Combine(Folder, "copy.ygen2"), modConst.ProjectFile)
+        Assert.Contains("Extension=.htm", File.ReadAllText(Path.Combine(Folder, "copy.ygen2")))
+        Answering(Sub() f.mnuSettings.PerformClick(), New Action(Of Form)(Sub(s)
+                                                                              Assert.Equal("pw", CObj(s).txtFTPPassword.Text)
+                                                                              CObj(s).cmdExit.PerformClick()
+                                                                          End Sub))
+        f.Dispose()
+    End Sub
+End Class

@@ -115,27 +115,33 @@ Module TestSupport
     End Sub
 
     ''' <summary>
-    ''' Runs Action; each message box or input box it opens is answered in turn by clicking the
-    ''' button named in Answers (or typing the text for an input box). Returns the texts shown.
+    ''' Runs Action; each modal dialog it opens is answered in turn from Answers: a button's text is
+    ''' clicked, an Action(Of Form) is run on the dialog, and any other text is typed into the
+    ''' dialog's first text box before OK, Open or Save is clicked. Unanswered dialogs get OK.
+    ''' Returns the text each dialog showed.
     ''' </summary>
-    Function Answering(ByVal Action As Action, ParamArray Answers As String()) As List(Of String)
+    Function Answering(ByVal Action As Action, ParamArray Answers As Object()) As List(Of String)
         Dim Shown As New List(Of String)
         Dim Seen As New HashSet(Of Form)
         Dim Timer As New Timer With {.Interval = 50}
         AddHandler Timer.Tick,
             Sub()
                 For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
-                    If Not frm.Modal OrElse Seen.Contains(frm) Then Continue For
+                    If Not frm.Modal OrElse Not frm.Visible OrElse Seen.Contains(frm) Then Continue For
                     Seen.Add(frm)
-                    Dim Answer As String = If(Shown.Count < Answers.Length, Answers(Shown.Count), "OK")
+                    Dim Answer As Object = If(Shown.Count < Answers.Length, Answers(Shown.Count), "OK")
                     Shown.Add(frm.Text & ": " & String.Join(" ", AllControls(frm).Where(Function(c) TypeOf c Is Label).Select(Function(c) c.Text)) & MessageText(frm))
-                    Dim Buttons = AllControls(frm).OfType(Of Button).ToList
-                    Dim Box As Control = AllControls(frm).FirstOrDefault(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown))
-                    If Box IsNot Nothing AndAlso Answer <> "Cancel" Then
-                        Box.Text = Answer
-                        Answer = Buttons.Select(Function(x) x.Text.Replace("&", "")).FirstOrDefault(Function(t) t = "OK" OrElse t = "Open" OrElse t = "Save")
+                    If TypeOf Answer Is Action(Of Form) Then
+                        CType(Answer, Action(Of Form))(frm)
+                        Continue For
                     End If
-                    Dim b As Button = Buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = Answer)
+                    Dim Buttons = AllControls(frm).OfType(Of Button).ToList
+                    Dim b As Button = Buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = CStr(Answer))
+                    If b Is Nothing Then
+                        Dim Box As Control = AllControls(frm).FirstOrDefault(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown))
+                        If Box IsNot Nothing Then Box.Text = CStr(Answer)
+                        b = Buttons.FirstOrDefault(Function(x) {"OK", "Open", "Save"}.Contains(x.Text.Replace("&", "")))
+                    End If
                     If b IsNot Nothing Then b.PerformClick() Else frm.Close()
                 Next
             End Sub
