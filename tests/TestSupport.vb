@@ -122,17 +122,31 @@ Module TestSupport
     ''' </summary>
     Function Answering(ByVal Action As Action, ParamArray Answers As Object()) As List(Of String)
         Dim Shown As New List(Of String)
-        Dim Seen As New HashSet(Of Form)
+        Dim Seen As New Dictionary(Of Form, Date)
+        Dim Failure As Exception = Nothing
         Dim Timer As New Timer With {.Interval = 50}
         AddHandler Timer.Tick,
             Sub()
                 For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList
-                    If Not frm.Modal OrElse Not frm.Visible OrElse Seen.Contains(frm) Then Continue For
-                    Seen.Add(frm)
+                    If Not frm.Modal OrElse Not frm.Visible Then Continue For
+                    ' A dialog still open long after it was answered is closed, so a failing test ends.
+                    If Seen.ContainsKey(frm) Then
+                        If (Now - Seen(frm)).TotalSeconds > 20 Then frm.Close()
+                        Continue For
+                    End If
+                    Seen.Add(frm, Now)
                     Dim Answer As Object = If(Shown.Count < Answers.Length, Answers(Shown.Count), "OK")
                     Shown.Add(frm.Text & ": " & String.Join(" ", AllControls(frm).Where(Function(c) TypeOf c Is Label).Select(Function(c) c.Text)) & MessageText(frm))
                     If TypeOf Answer Is Action(Of Form) Then
-                        CType(Answer, Action(Of Form))(frm)
+                        Dim Work As Action(Of Form) = Answer
+                        frm.BeginInvoke(Sub()
+                                            Try
+                                                Work(frm)
+                                            Catch ex As Exception
+                                                If Failure Is Nothing Then Failure = ex
+                                                frm.Close()
+                                            End Try
+                                        End Sub)
                         Continue For
                     End If
                     Dim Buttons = AllControls(frm).OfType(Of Button).ToList
@@ -151,6 +165,7 @@ Module TestSupport
         Finally
             Timer.Stop()
         End Try
+        If Failure IsNot Nothing Then Throw New Exception("In a dialog: " & Failure.Message & " after " & String.Join(" | ", Shown), Failure)
         Return Shown
     End Function
 

@@ -1,0 +1,44 @@
+Public Class ContentCreatorTests
+    <Fact>
+    Sub NewsItemsAreCreatedTaggedAndSummarised()
+        Dim p As String = NewProject("",
+            "Templates/news0000.template", "[include=header_news0000.inc][include=content_news0000.inc]",
+            "Includes/header_news0000.inc", "<title>$NewsBareTitle$</title>",
+            "Includes/content_news0000.inc", "<h1>$NewsTitle$</h1>$NewsDate$ $NewsStory$ $NewsTags$",
+            "ContentCreator/outer.txt", "<ul>$inner$</ul>", "ContentCreator/inner.txt", "<li>$NewsNum$ $NewsTitle$ $NewsLink$</li>")
+        Dim f As frmMain = OpenMain(p)
+        Dim Picked As String = ""
+        Dim Shown = Answering(Sub() f.mnuContentCreator.PerformClick(),
+            New Action(Of Form)(Sub(x)
+                                    Dim cc As frmContentCreator = x
+                                    Assert.Equal(Now.ToString("dd MMMM, yyyy"), cc.txtDate.Text)
+                                    CallPrivate(cc, "cmdAdd_Click", cc.cmdAdd, EventArgs.Empty)
+                                    cc.txtTitle.Text = "First" : cc.txtStory.Text = "Story one" : cc.txtTags.Text = "a, b" : cc.txtDate.Text = "01 January, 2026"
+                                    cc.cmdGen.PerformClick()
+                                    cc.txtTitle.Text = "Second" : cc.txtStory.Text = "Story two" : cc.txtTags.Text = "b" : cc.txtDate.Text = "02 February, 2026"
+                                    cc.cmdGen.PerformClick()
+                                    cc.cmdChooseTags.PerformClick()
+                                    Picked = cc.txtTags.Text
+                                    cc.cmdExit.PerformClick()
+                                End Sub),
+            New Action(Of Form)(Sub(x)
+                                    Dim le As frmContentLineEdit = x
+                                    le.txtIncludeFile.Text = "news_list.inc" : le.txtOuterTemplate.Text = "outer.txt" : le.txtInnerTemplate.Text = "inner.txt" : le.txtCount.Text = "10"
+                                    le.cmdSave.PerformClick()
+                                End Sub),
+            "OK", "OK",
+            New Action(Of Form)(Sub(x)
+                                    Dim pt As frmPickTags = x
+                                    Assert.Equal({"a", "b"}, pt.List1.Items.Cast(Of String).ToArray)
+                                    pt.List1.SetSelected(1, True)
+                                    pt.cmdOK.PerformClick()
+                                End Sub))
+        Assert.Contains("news0002.template generated", Shown(3))
+        Assert.Equal("b", Picked)
+        Assert.Contains("<!-- title -->Second<!-- end title -->", ReadOut(p, "Includes/content_news0002.inc"))
+        Assert.Equal("<title>First</title>", ReadOut(p, "Includes/header_news0001.inc"))
+        Assert.Equal("[include=header_news0002.inc][include=content_news0002.inc]", ReadOut(p, "Templates/news0002.template"))
+        Assert.Equal("<ul><li>0002 Second news0002.html</li><li>0001 First news0001.html</li></ul>", ReadOut(p, "Includes/news_list.inc"))
+        f.Dispose()
+    End Sub
+End Class
