@@ -78,6 +78,10 @@ Module TestSupport
     ''' </summary>
     Function OpenMain(Optional ByVal ProjectFile As String = "") As frmMain
         Init()
+        ' Windows left open by an earlier test are closed first.
+        For Each Old As Form In Application.OpenForms.Cast(Of Form).ToList
+            Old.Dispose()
+        Next
         SJVars.clsShared.cSettings.sSet("NoAutoCheck", True)
         SJVars.clsShared.cSettings.SaveSettings(SETTINGSFILE)
         Dim f As New frmMain
