@@ -392,6 +392,9 @@ L0:
         ' Each editor gets its own Find dialog, so search state is kept per file.
         Find = New frmFind(clsShared.cLog, clsShared.cLang)
         clsShared.cSettings.ReadWindowSettings("Editor", Me, True)
+        ' Under Mono the colours set by LoadFile before the window existed are lost when it is
+        ' created, so the markup is coloured again here.
+        UpdateMarkup()
 
     End Sub
 
@@ -504,7 +507,7 @@ L0:
         Dim LinkLoc As String
         ' The branch is chosen only by the colour at the caret. Text typed since the last
         ' UpdateMarkup is not coloured yet, so double-clicking it does nothing.
-        If RichTextBox1.SelectionColor = IncludeColour Then
+        If RichTextBox1.SelectionColor.ToArgb = IncludeColour.ToArgb Then
             startloc = InStrRev(RichTextBox1.Text, "[", RichTextBox1.SelectionStart, CompareMethod.Binary)
             endloc = InStr(startloc, RichTextBox1.Text, "]", CompareMethod.Binary)
             RichTextBox1.SelectionLength = 0
@@ -533,7 +536,7 @@ L0:
                 End If
                 RunEditor(LinkLoc)
             End If
-        ElseIf RichTextBox1.SelectionColor = IncludeIfColour Then
+        ElseIf RichTextBox1.SelectionColor.ToArgb = IncludeIfColour.ToArgb Then
             startloc = InStrRev(RichTextBox1.Text, "[", RichTextBox1.SelectionStart, CompareMethod.Binary)
             endloc = InStr(startloc, RichTextBox1.Text, "]", CompareMethod.Binary)
             RichTextBox1.SelectionLength = 0
@@ -563,7 +566,7 @@ L0:
                     RunEditor(LinkLoc)
                 End If
             End If
-        ElseIf RichTextBox1.SelectionColor = CSSColour Then
+        ElseIf RichTextBox1.SelectionColor.ToArgb = CSSColour.ToArgb Then
             'Search back to the first single quote, and forward to the second
             startloc = InStrRev(RichTextBox1.Text, "'", RichTextBox1.SelectionStart, CompareMethod.Binary)
             ' The search starts one past the opening quote so that it finds the closing one.

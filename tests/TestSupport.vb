@@ -104,7 +104,9 @@ Module TestSupport
     End Function
 
     Function Field(ByVal Target As Object, ByVal Name As String) As Object
-        Return Target.GetType.GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Target)
+        Dim Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim f As FieldInfo = Target.GetType.GetField(Name, Flags)
+        Return If(f Is Nothing, Target.GetType.GetProperty(Name, Flags).GetValue(Target), f.GetValue(Target))
     End Function
 
     Sub Click(ByVal Target As Object, ByVal Name As String)

@@ -1,0 +1,102 @@
+Public Class EditorTests
+    Private Shared Function OpenEditor(ByRef f As frmMain, ByVal Template As String, ParamArray Files As String()) As frmEditor
+        Dim p As String = NewProject("", {"Templates/a.template", Template, "Includes/head.inc", "H"}.Concat(Files).ToArray)
+        f = OpenMain(p)
+        colEditing.Clear()
+        f.cmdGenAll.PerformClick()
+        SelectItems(f, "a")
+        CallPrivate(f, "Listview1_DoubleClick", f.ListView1, EventArgs.Empty)
+        Dim ed As frmEditor = colEditing(1)
+        Assert.True(ed.Visible)
+        Return ed
+    End Function
+
+    Private Shared Sub Caret(ByVal ed As frmEditor, ByVal Find As String, ByVal Length As Integer)
+        ed.RichTextBox1.Select(ed.RichTextBox1.Text.IndexOf(Find), Length)
+    End Sub
+
+    <Fact>
+    Sub EditorColoursFormatsInsertsAndSaves()
+        Dim f As frmMain = Nothing
+        Dim ed As frmEditor = OpenEditor(f, "[include=head.inc][var v=1]word")
+        Caret(ed, "head", 0)
+        Assert.Equal(IncludeColour.ToArgb, ed.RichTextBox1.SelectionColor.ToArgb)
+        Caret(ed, "v=1", 0)
+        Assert.Equal(VarColour.ToArgb, ed.RichTextBox1.SelectionColor.ToArgb)
+        Caret(ed, "word", 4)
+        ed.tsbBold.PerformClick()
+        Caret(ed, "word", 4)
+        Answering(Sub() ed.tsbColour.PerformClick(), "OK")
+        Assert.Contains("<b><font color = '#", ed.RichTextBox1.Text)
+        Assert.Contains("'>word</font></b>", ed.RichTextBox1.Text)
+        ed.RichTextBox1.Select(0, 0)
+        Answering(Sub() ed.TableWizardToolStripMenuItem.PerformClick(), "OK")
+        Assert.StartsWith("<table Border=0 Width=100% cellpadding=5 cellspacing=0>" & vbCrLf & "<tr>" & vbCrLf & "<td align=left valign=top>Cell</td>", ed.RichTextBox1.Text)
+        ed.RichTextBox1.Select(0, 0)
+        Answering(Sub() ed.tsbPickInc.PerformClick(), Path.Combine(cPaths.GetIncludePath, "head.inc"))
+        ed.RichTextBox1.Select(0, 0)
+        ed.tsbIncIf.PerformClick()
+        ed.ToolStripButton1.PerformClick()
+        CType(ed.tssVars.DropDownItems(0), ToolStripMenuItem).PerformClick()
+        Assert.StartsWith("[includeif VARNAME,IfSet.inc,(IfNotSet.inc)][var X=Value][v][include=head.inc]<table", ed.RichTextBox1.Text)
+        Dim Drop As New DataObject(DataFormats.FileDrop, {Path.Combine(cPaths.ProjectPath, "images", "a.png"), Path.Combine(cPaths.ProjectPath, "doc.pdf")})
+        ed.RichTextBox1.Select(0, 0)
+        CallPrivate(ed, "RichTextBox1_DragDrop", ed.RichTextBox1, New DragEventArgs(Drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+        Assert.StartsWith("<img src='/images/a.png' alt='a.png'>" & vbCrLf & "<a href='/doc.pdf' title='doc.pdf'>link text</a>" & vbCrLf, ed.RichTextBox1.Text)
+        Dim Shown = Answering(Sub() ed.ValidateMarkupToolStripMenuItem.PerformClick())
+        Assert.Contains("<Table> 1  </Table> 1", Shown.Single)
+        Dim Text As String = ed.RichTextBox1.Text
+        CallPrivate(ed, "cmdSave_Click", ed.cmdSave, EventArgs.Empty)
+        Assert.Equal(0, colEditing.Count)
+        Assert.False(ed.Visible)
+        Assert.Equal(Text, ReadOut(modConst.ProjectFile, "Templates/a.template"))
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Sub EditorFindsReplacesFollowsIncludesGeneratesAndPreviews()
+        Dim f As frmMain = Nothing
+        Dim ed As frmEditor = OpenEditor(f, "cat [include=head.inc] Cat cat <link href='/style.css'>", "style.css", "body{}")
+        Dim Found As New List(Of Integer)
+        Answering(Sub() ed.FindF3ToolStripMenuItem.PerformClick(),
+            New Action(Of Form)(Sub(x)
+                                    Dim Find As Lorbeto.frmFind = x
+                                    Find.txtFind.Text = "cat"
+                                    Find.cmdFind.PerformClick()
+                                    Find.cmdFind.PerformClick()
+                                    Found.Add(ed.RichTextBox1.SelectionStart)
+                                    Find.cmdPrevious.PerformClick()
+                                    Found.Add(ed.RichTextBox1.SelectionStart)
+                                    Find.txtReplace.Text = "dog"
+                                    Find.chkCase.Checked = True
+                                    Find.cmdReplaceAll.PerformClick()
+                                    Find.cmdClose.PerformClick()
+                                End Sub))
+        Assert.Equal({23, 0}, Found.ToArray)
+        Assert.StartsWith("dog [include=head.inc] Cat dog", ed.RichTextBox1.Text)
+        Caret(ed, "head.inc", 0)
+        CallPrivate(ed, "RichTextBox1_DoubleClick", ed.RichTextBox1, EventArgs.Empty)
+        Assert.True(colEditing.Contains(Path.Combine(cPaths.GetIncludePath, "head.inc")))
+        Dim Inc As frmEditor = colEditing(Path.Combine(cPaths.GetIncludePath, "head.inc"))
+        Assert.StartsWith("H", Inc.RichTextBox1.Text)
+        Inc.RichTextBox1.Text = "Head"
+        CallPrivate(Inc, "cmdSave_Click", Inc.cmdSave, EventArgs.Empty)
+        Caret(ed, "style.css", 0)
+        CallPrivate(ed, "RichTextBox1_DoubleClick", ed.RichTextBox1, EventArgs.Empty)
+        Assert.True(colEditing.Contains(Path.Combine(cPaths.ProjectPath, "style.css")))
+        CallPrivate(ed, "cmdGenerate_Click", ed.cmdGenerate, EventArgs.Empty)
+        Assert.StartsWith("dog Head Cat dog", ReadOut(modConst.ProjectFile, "a.html"))
+        OpenedFiles()
+        CallPrivate(ed, "cmdPreview_Click", ed.cmdPreview, EventArgs.Empty)
+        Assert.Contains("a.html", OpenedFiles())
+        ed.OpenProjectFolderToolStripMenuItem.PerformClick()
+        Assert.Contains(cPaths.ProjectPath, OpenedFiles())
+        Dim Shown = Answering(Sub()
+                                  ed.ConstantsToolStripMenuItem.PerformClick()
+                                  ed.UsageToolStripMenuItem.PerformClick()
+                              End Sub)
+        Assert.Contains("$PAGEURL", Shown(0))
+        Assert.Contains("Double-click includes", Shown(1))
+        f.Dispose()
+    End Sub
+End Class
