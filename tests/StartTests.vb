@@ -10,18 +10,30 @@ Public Class StartTests
         f.Dispose()
     End Sub
 
-    <Fact>
-    Sub AutoRunGeneratesEveryPageAndExits()
-        Dim p As String = NewProject("", "Templates/index.template", "[include=head.inc]<p>{x}</p>[var x=1]", "Includes/head.inc", "<title>T</title>")
-        Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "yGen2.exe") & """ /AUTO """ & p & """")
+    Private Shared Sub RunProgram(ByVal DataFolder As String, ByVal Args As String)
+        Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "yGen2.exe") & """ " & Args)
         psi.UseShellExecute = False
         psi.RedirectStandardError = True
-        psi.EnvironmentVariables("XDG_DATA_HOME") = NewFolder()
+        psi.EnvironmentVariables("XDG_DATA_HOME") = DataFolder
         Using proc As Process = Process.Start(psi)
             Dim err As String = proc.StandardError.ReadToEnd
             Assert.True(proc.WaitForExit(60000))
             Assert.True(err = "", err)
         End Using
+    End Sub
+
+    <Fact>
+    Sub AutoRunGeneratesEveryPageOrTheNamedOnesAndExits()
+        Dim p As String = NewProject("ProjectTitle=Site" & vbLf, "Templates/index.template", "[include=head.inc]<p>{x}</p>[var x=1]", "Includes/head.inc", "<title>T</title>", "Templates/other.template", "O")
+        Dim Data As String = NewFolder()
+        RunProgram(Data, "/AUTO """ & p & """ /GEN other.template")
+        Assert.Equal("O", ReadOut(p, "other.html"))
+        Assert.False(File.Exists(Path.Combine(Path.GetDirectoryName(p), "index.html")))
+        RunProgram(Data, "/AUTO """ & p & """")
         Assert.Equal("<title>T</title><p>1</p>", ReadOut(p, "index.html"))
+        Dim Ini As String = File.ReadAllText(Path.Combine(Data, "Tallbridge Works", "yGen2", "yGen.ini"))
+        Assert.Contains("LastLoaded=" & p, Ini)
+        Assert.Contains("MainWidth=", Ini)
+        Assert.Contains("ProjectTitle=Site", File.ReadAllText(p))
     End Sub
 End Class
