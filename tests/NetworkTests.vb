@@ -52,6 +52,13 @@ Public Class NetworkTests
             SelectItems(f, "a")
             Assert.Empty(Answering(Sub() CallPrivate(f, "cmdUploadSel_Click", f.cmdUploadSel, EventArgs.Empty)))
             Assert.Equal("Could not connect to 127.0.0.1", f.tsbStatus.Text)
+            cProject.sSet("FTPPassword3", SJVars.clsShared.cEncrypt.EncryptThenWrapW("secret"))
+            File.Delete(Path.Combine(Remote, "a.html"))
+            File.Delete(Path.Combine(Remote, "b.html"))
+            CallPrivate(f, "cmdStopUpload_Click", f.cmdStopUpload, EventArgs.Empty)
+            Assert.Empty(Answering(Sub() CallPrivate(f, "cmdUploadAll_Click", f.cmdUploadAll, EventArgs.Empty)))
+            Assert.True(File.Exists(Path.Combine(Remote, "a.html")))
+            Assert.False(File.Exists(Path.Combine(Remote, "b.html")))
             f.Dispose()
         Finally
             Server.Kill()
