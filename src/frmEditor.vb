@@ -436,7 +436,10 @@ L0:
             RichTextBox1.SuspendLayout()
 
             'Update back to Rich
+            Dim TextLength As Integer = RichTextBox1.TextLength
             RichTextBox1.Rtf = RTB.Rtf
+            ' Under Mono the Rtf round trip adds empty lines at the end; they are taken off again.
+            If RichTextBox1.TextLength > TextLength Then RichTextBox1.Select(TextLength, RichTextBox1.TextLength - TextLength) : RichTextBox1.SelectedText = ""
 
             RichTextBox1.SelectionLength = 0
             RichTextBox1.SelectionStart = StartPos

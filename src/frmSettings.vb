@@ -71,6 +71,8 @@ Friend Class frmSettings
 		Dim Cancel As Boolean = eventArgs.Cancel
 		Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 		
+		' Under Mono, hiding the dialog after OK also arrives here as a user close; only a close of
+		' the visible window counts as a cancel.
 		If UnloadMode = System.Windows.Forms.CloseReason.UserClosing And Me.Visible Then
 			Cancelled = True
 			Me.Hide()
