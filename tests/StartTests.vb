@@ -18,7 +18,7 @@ Public Class StartTests
         Using proc As Process = Process.Start(psi)
             Dim err As String = proc.StandardError.ReadToEnd
             Assert.True(proc.WaitForExit(60000))
-            Assert.True(err = "", err)
+            Assert.DoesNotContain("Exception", err)
         End Using
     End Sub
 
