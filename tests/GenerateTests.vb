@@ -19,17 +19,12 @@ Public Class GenerateTests
     Sub GlobalsAndRunAfterCompile()
         Dim Marker As String = Path.Combine(NewFolder(), "ran")
         Dim Script As String = Path.Combine(NewFolder(), "after.sh")
-        File.WriteAllText(Script, "#!/bin/sh" & vbLf & "touch '" & Marker & "'" & vbLf)
-        Process.Start("chmod", "+x """ & Script & """").WaitForExit()
+        WriteScript(Script, "touch '" & Marker & "'")
         Dim p As String = NewProject("RunAfterCompile=" & Script & vbLf, "Templates/a.template", "[g]{h}", "yGen_Globals.txt", "g, global" & vbCrLf & "h, 2")
         Dim f As frmMain = OpenMain(p)
         f.cmdGenAll.PerformClick()
         Assert.Equal("global2", ReadOut(p, "a.html"))
-        For i As Integer = 1 To 50
-            If File.Exists(Marker) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
-        Assert.True(File.Exists(Marker))
+        Assert.True(WaitForFile(Marker))
         f.Dispose()
     End Sub
 

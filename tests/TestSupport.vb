@@ -14,12 +14,8 @@ Module TestSupport
     ''' What the desktop opener or the browser was asked to open since the last call.
     ''' </summary>
     Function OpenedFiles() As String
-        For i As Integer = 1 To 50
-            If File.Exists(Opened) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
+        If Not WaitForFile(Opened) Then Return ""
         Threading.Thread.Sleep(200)
-        If Not File.Exists(Opened) Then Return ""
         Dim s As String = File.ReadAllText(Opened)
         File.Delete(Opened)
         Return s
@@ -36,13 +32,31 @@ Module TestSupport
         Dim Bin As String = NewFolder()
         Opened = Path.Combine(Bin, "opened.txt")
         For Each Name As String In {"xdg-open", "Iexplore.exe"}
-            File.WriteAllText(Path.Combine(Bin, Name), "#!/bin/sh" & vbLf & "echo ""$0 $@"" >> '" & Opened & "'" & vbLf)
-            Process.Start("chmod", "+x """ & Path.Combine(Bin, Name) & """").WaitForExit()
+            WriteScript(Path.Combine(Bin, Name), "echo ""$0 $@"" >> '" & Opened & "'")
         Next
         Environment.SetEnvironmentVariable("PATH", Bin & ":" & Environment.GetEnvironmentVariable("PATH"))
         Datapath = SJVars.clsShared.cSpecialFolders.LocalAppFolderNoVersion()
         SETTINGSFILE = Path.Combine(Datapath, "yGen.ini")
     End Sub
+
+    ''' <summary>
+    ''' A shell script that programs started by the program can run.
+    ''' </summary>
+    Sub WriteScript(ByVal Filename As String, ByVal Body As String)
+        File.WriteAllText(Filename, "#!/bin/sh" & vbLf & Body & vbLf)
+        Process.Start("chmod", "+x """ & Filename & """").WaitForExit()
+    End Sub
+
+    ''' <summary>
+    ''' Waits up to five seconds for a file that another process writes.
+    ''' </summary>
+    Function WaitForFile(ByVal Filename As String) As Boolean
+        For i As Integer = 1 To 50
+            If File.Exists(Filename) Then Return True
+            Threading.Thread.Sleep(100)
+        Next
+        Return False
+    End Function
 
     Function NewFolder() As String
         Dim d As String = Path.Combine(Path.GetTempPath(), "ygen2test", Guid.NewGuid.ToString("N"))
