@@ -27,6 +27,7 @@ Partial Friend Class frmContentCreator
         ' Saves the current set, then only hides the form.
         Savelist(CurrentCCNumber)
         Me.Hide()
+        Me.DialogResult = DialogResult.OK
         System.Windows.Forms.Application.DoEvents()
     End Sub
 

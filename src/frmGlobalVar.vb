@@ -6,7 +6,7 @@ Public Class frmGlobalVar
     ''' </summary>
     Private Sub StripvarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StripvarToolStripMenuItem.Click
         ' Remove "var="
-        Dim vars As String() = Split(TextBox1.Text, vbCrLf)
+        Dim vars As String() = Split(Replace(TextBox1.Text, vbCr, ""), vbLf)
         Dim sb As New System.Text.StringBuilder
         For Each v In vars
             If v.StartsWith("[") Then

@@ -40,6 +40,11 @@ Partial Friend Class frmMain
             cDelay.Delay(3)
         End If
 
+        ' The windows are released while the display is still open; under Mono, End would leave
+        ' them to finalizers that run after it has gone.
+        For i As Integer = Application.OpenForms.Count - 1 To 0 Step -1
+            Application.OpenForms(i).Dispose()
+        Next
         End
 
     End Sub

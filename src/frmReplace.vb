@@ -40,6 +40,7 @@ Friend Class frmReplace
     SaveFormSettings()
     ' Hide does not raise FormClosing, so the path is saved here explicitly.
     Me.Hide()
+    Me.DialogResult = DialogResult.OK
     System.Windows.Forms.Application.DoEvents()
   End Sub
 

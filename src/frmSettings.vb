@@ -18,7 +18,9 @@ Friend Class frmSettings
     Public Event CheckForUpdate()
 	''' <summary>
 	''' Cancel and a user close set this to True, while OK and the update check set it to False.
-	''' Callers read it after the form hides.
+	''' Callers read it after the form hides. Each button sets DialogResult after hiding, which ends
+	''' the dialog and enables its owner again under Mono; set while visible, it would raise a user
+	''' close and count as a cancel.
 	''' </summary>
 	Public Cancelled As Boolean
 #End Region
@@ -33,6 +35,7 @@ Friend Class frmSettings
         Cancelled = False
         FormToProject()
         Me.Hide()
+        Me.DialogResult = DialogResult.OK
         Application.DoEvents()
         RaiseEvent CheckForUpdate()
     End Sub
@@ -40,6 +43,7 @@ Friend Class frmSettings
     Private Sub cmdExit_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdExit.Click
 		Cancelled = True
 		Me.Hide()
+		Me.DialogResult = DialogResult.Cancel
 		System.Windows.Forms.Application.DoEvents()
 	End Sub
 
@@ -47,6 +51,7 @@ Friend Class frmSettings
 		Cancelled = False
         FormToProject()
         Me.Hide()
+        Me.DialogResult = DialogResult.OK
 		System.Windows.Forms.Application.DoEvents()
     End Sub
 

@@ -7,6 +7,7 @@ Friend Class frmTableBuilder
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
         ' Hidden rather than closed, so the caller can still read Cancelled and TableString.
         Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
         Application.DoEvents()
     End Sub
 
@@ -17,6 +18,7 @@ Friend Class frmTableBuilder
         Call BuildTableString()
 
         Me.Hide()
+        Me.DialogResult = DialogResult.OK
         Application.DoEvents()
     End Sub
 

@@ -7,9 +7,26 @@ Namespace Lorbeto
             Me.Log = Log
         End Sub
 
+        ' Mono's dialogs match patterns by case, so each pattern is listed in every case of its
+        ' letters, after the patterns as given: they then match any case, as on Windows.
         Private Shared Function PatternFilter(ByVal Patterns As String) As String
             Dim p As String = Replace(Patterns, " ", "")
-            Return p & "|" & p
+            Dim Cases As New List(Of String)(p.Split(";"c))
+            For Each Pattern As String In p.Split(";"c)
+                Dim Found As New List(Of String) From {""}
+                For Each c As Char In Pattern
+                    Dim Longer As New List(Of String)
+                    For Each s As String In Found
+                        Longer.Add(s & Char.ToLower(c))
+                        If Char.ToUpper(c) <> Char.ToLower(c) Then Longer.Add(s & Char.ToUpper(c))
+                    Next
+                    Found = Longer
+                Next
+                For Each s As String In Found
+                    If Not Cases.Contains(s) Then Cases.Add(s)
+                Next
+            Next
+            Return p & "|" & String.Join(";", Cases)
         End Function
 
         ' Opens an existing file; "" when cancelled.

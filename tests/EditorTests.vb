@@ -31,6 +31,7 @@ Public Class EditorTests
         Assert.Contains("'>word</font></b>", ed.RichTextBox1.Text)
         ed.RichTextBox1.Select(0, 0)
         Answering(Sub() ed.TableWizardToolStripMenuItem.PerformClick(), "OK")
+        Assert.True(Usable(ed))
         Assert.StartsWith("<table Border=0 Width=100% cellpadding=5 cellspacing=0>" & vbCrLf & "<tr>" & vbCrLf & "<td align=left valign=top>Cell</td>", ed.RichTextBox1.Text)
         ed.RichTextBox1.Select(0, 0)
         Answering(Sub() ed.tsbPickInc.PerformClick(), Path.Combine(cPaths.GetIncludePath, "head.inc"))

@@ -3,7 +3,12 @@ Public Class ProjectTests
     Sub OpenAndSaveProject()
         Dim p As String = NewProject("ProjectTitle=Old" & vbLf, "Templates/a.template", "A")
         Dim f As frmMain = OpenMain()
-        Dim Shown = Answering(Sub() f.mnuOpenProject.PerformClick(), p)
+        SJVars.clsShared.cSettings.sSet("PreviousPath", Path.GetDirectoryName(p))
+        Dim Shown = Answering(Sub() f.mnuOpenProject.PerformClick(),
+            New Action(Of Form)(Sub(d)
+                                    Assert.Contains("site.ygen2", AllControls(d).OfType(Of ListView).Single.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                    Reply(d, p)
+                                End Sub))
         Assert.Equal(p, modConst.ProjectFile)
         Assert.Equal("a", f.ListView1.Items(0).Text)
         f.txtProjTitle.Text = "New title"

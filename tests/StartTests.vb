@@ -10,16 +10,42 @@ Public Class StartTests
         f.Dispose()
     End Sub
 
-    Private Shared Sub RunProgram(ByVal DataFolder As String, ByVal Args As String)
+    ''' <summary>
+    ''' Runs the program, and xdotool with XdoArgs while it runs; the program must end by itself
+    ''' with exit code 0 and no exception.
+    ''' </summary>
+    Private Shared Sub RunProgram(ByVal DataFolder As String, ByVal Args As String, Optional ByVal XdoArgs As String = "")
         Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "yGen2.exe") & """ " & Args)
         psi.UseShellExecute = False
         psi.RedirectStandardError = True
         psi.EnvironmentVariables("XDG_DATA_HOME") = DataFolder
         Using proc As Process = Process.Start(psi)
-            Dim err As String = proc.StandardError.ReadToEnd
-            Assert.True(proc.WaitForExit(60000))
-            Assert.DoesNotContain("Exception", err)
+            Dim err = proc.StandardError.ReadToEndAsync
+            If XdoArgs <> "" Then
+                Using xdo As Process = Process.Start("xdotool", XdoArgs)
+                    If Not xdo.WaitForExit(30000) Then xdo.Kill()
+                End Using
+            End If
+            Dim Ended As Boolean = proc.WaitForExit(60000)
+            If Not Ended Then proc.Kill()
+            Assert.True(Ended)
+            Assert.DoesNotContain("Exception", err.Result)
+            Assert.Equal(0, proc.ExitCode)
         End Using
+    End Sub
+
+    <Fact>
+    Sub ExitSavesTheProjectAndEndsCleanly()
+        Dim p As String = NewProject("", "Templates/index.template", "I")
+        Dim Data As String = NewFolder()
+        Directory.CreateDirectory(Path.Combine(Data, "Tallbridge Works", "yGen2"))
+        File.WriteAllText(Path.Combine(Data, "Tallbridge Works", "yGen2", "yGen.ini"), "NoAutoCheck=True" & vbLf)
+        ' Without the windows released first, about every other quit ended in an exception.
+        For i As Integer = 1 To 3
+            File.WriteAllText(p, "")
+            RunProgram(Data, """" & p & """", "search --sync --onlyvisible --name ^Exit$ sleep 1 mousemove --window %1 5 5 click 1")
+            Assert.Contains("ProjectTitle=", File.ReadAllText(p))
+        Next
     End Sub
 
     <Fact>

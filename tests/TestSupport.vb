@@ -169,14 +169,7 @@ Module TestSupport
                                         End Sub)
                         Continue For
                     End If
-                    Dim Buttons = AllControls(frm).OfType(Of Button).ToList
-                    Dim b As Button = Buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = CStr(Answer))
-                    If b Is Nothing Then
-                        Dim Box As Control = AllControls(frm).FirstOrDefault(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown))
-                        If Box IsNot Nothing Then Box.Text = CStr(Answer)
-                        b = Buttons.FirstOrDefault(Function(x) {"OK", "Open", "Save"}.Contains(x.Text.Replace("&", "")))
-                    End If
-                    If b IsNot Nothing Then b.PerformClick() Else frm.Close()
+                    Reply(frm, CStr(Answer))
                 Next
             End Sub
         Timer.Start()
@@ -189,12 +182,36 @@ Module TestSupport
         Return Shown
     End Function
 
+    ''' <summary>
+    ''' Clicks the dialog's button with this text; failing that, types the text into its first text
+    ''' box and clicks OK, Open or Save.
+    ''' </summary>
+    Sub Reply(ByVal frm As Form, ByVal Text As String)
+        Dim Buttons = AllControls(frm).OfType(Of Button).ToList
+        Dim b As Button = Buttons.FirstOrDefault(Function(x) x.Text.Replace("&", "") = Text)
+        If b Is Nothing Then
+            Dim Box As Control = AllControls(frm).FirstOrDefault(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown))
+            If Box IsNot Nothing Then Box.Text = Text
+            b = Buttons.FirstOrDefault(Function(x) {"OK", "Open", "Save"}.Contains(x.Text.Replace("&", "")))
+        End If
+        If b IsNot Nothing Then b.PerformClick() Else frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Whether a user's click reaches the window: Mono disables a modal dialog's owners apart
+    ''' from their Enabled property.
+    ''' </summary>
+    Function Usable(ByVal frm As Form) As Boolean
+        Dim XplatUI As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")
+        Return XplatUI.GetMethod("IsEnabled", BindingFlags.Static Or BindingFlags.NonPublic).Invoke(Nothing, {frm.Handle})
+    End Function
+
     Private Function MessageText(ByVal frm As Form) As String
         Dim f As FieldInfo = frm.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
         Return If(f Is Nothing, "", CStr(f.GetValue(frm)))
     End Function
 
-    Private Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+    Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
         Return Parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 End Module

@@ -34,8 +34,9 @@ Public Class ToolFormTests
         Dim f As frmMain = OpenMain(p)
         f.EditGlobalVariablesToolStripMenuItem.PerformClick()
         Dim g As frmGlobalVar = Application.OpenForms.OfType(Of frmGlobalVar).Single
-        g.TextBox1.Text = "[var colour=red]" & vbCrLf & "size, 2"
+        g.TextBox1.Text = "[var colour=red]" & vbLf & "size, 2"
         g.StripvarToolStripMenuItem.PerformClick()
+        Assert.StartsWith("colour,red" & vbLf & "size, 2", g.TextBox1.Text)
         g.cmdApply.PerformClick()
         f.cmdGenAll.PerformClick()
         Assert.Equal("red 2", ReadOut(p, "a.html"))
@@ -44,6 +45,21 @@ Public Class ToolFormTests
         Assert.False(g.Visible)
         Assert.Equal("colour, blue", ReadOut(p, "yGen_Globals.txt").Trim)
         g.Dispose()
+        f.Dispose()
+    End Sub
+
+    <Fact>
+    Sub DialogsGiveTheMainWindowBack()
+        Dim p As String = NewProject("", "Templates/a.template", "A")
+        Dim f As frmMain = OpenMain(p)
+        Answering(Sub() f.mnuSettings.PerformClick(), "OK")
+        Assert.True(Usable(f))
+        Answering(Sub() f.mnuReplace.PerformClick(), "Exit")
+        Assert.True(Usable(f))
+        Answering(Sub() f.mnuContentCreator.PerformClick(), "Exit")
+        Assert.True(Usable(f))
+        f.cmdGenAll.PerformClick()
+        Assert.Equal("A", ReadOut(p, "a.html"))
         f.Dispose()
     End Sub
 
