@@ -14,6 +14,8 @@ Partial Friend Class frmContentCreator
     Private Sub cmdChooseTags_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdChooseTags.Click
         Dim NewTags As New frmPickTags()
         NewTags.ShowDialog()
+        ' Nothing chosen leaves the tags as they are.
+        If NewTags.SelectedTags = "" Then Exit Sub
         If txtTags.Text <> "" Then
             ' The ", " separator matches the comma split used when generating.
             txtTags.Text = txtTags.Text & ", " & NewTags.SelectedTags
@@ -64,9 +66,10 @@ Partial Friend Class frmContentCreator
         Loop
         '2. Load the template source template, replace variables and copy to newtemplate named txtprefix+newnumber in the same directory
         cFile.LoadTextFile(IO.Path.Combine(templatePath, txtSourceTemplate.Text), TemplateText, False)
-        ' The extension comes from the source template's own key, then the project default, then
-        ' ".html". The new template records the same extension under its name without ".template".
-        ext = cProject.sGet("Ext_" & txtSourceTemplate.Text, cProject.sGet("Extension", ".html"))
+        ' The extension comes from the source template's own key (its name without ".template"),
+        ' then the project default, then ".html". The new template records the same extension
+        ' under its name without ".template".
+        ext = cProject.sGet("Ext_" & cFile.FileWithoutExt(txtSourceTemplate.Text), cProject.sGet("Extension", ".html"))
         ' Double quotes in the title become single quotes before the title is put into any file.
         txtTitle.Text = Replace(txtTitle.Text, """", "'")
         ReplaceVars(TemplateText)

@@ -11,7 +11,7 @@ Partial Friend Class frmMain
         Dim i As Short
         For i = 0 To ListView1.Items.Count - 1
             If ListView1.Items(i).Selected Then
-                cProject.DeleteSettingByName("Ext_" & ListView1.Items(i).Text)
+                cProject.DeleteSettingByName("Ext_" & clsShared.cFile.FileOnly(ListView1.Items(i).Text))
             End If
         Next
         SaveCurrentProject()
@@ -226,8 +226,9 @@ Partial Friend Class frmMain
 		Dim i As Short
 		For i = 0 To ListView1.Items.Count - 1
 			If ListView1.Items(i).Selected Then
-                ' The key "Ext_" plus the item text matches the one removed by cmdClearExt.
-                Call cProject.sSet("Ext_" & ListView1.Items(i).Text, Trim(txtExt.Text))
+                ' The key "Ext_" plus the bare template name is the one CompiledExtension reads
+                ' and cmdClearExt removes.
+                Call cProject.sSet("Ext_" & clsShared.cFile.FileOnly(ListView1.Items(i).Text), Trim(txtExt.Text))
 			End If
         Next
         SaveCurrentProject()

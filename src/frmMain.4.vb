@@ -357,7 +357,7 @@ ErrHand:
     End Sub
 
     Public Sub mnuHelpFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuHelpFile.Click
-        MsgBox("Usage: " & UsageString)
+        MsgBox(UsageString)
     End Sub
 
     ''' <summary>

@@ -495,8 +495,10 @@ eTrap:
                 End If
             End If
             If WithMore And RowCount < 25 And WithMoreSet = True Then
+                ' More lists the words found fewer times as well, each once.
                 WithMoreSet = False
-                Refine = Refine + 2
+                Refine = Refine - 1
+                Keywords = ""
                 Continue Do
             End If
             Exit Do

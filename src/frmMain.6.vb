@@ -192,18 +192,18 @@ Partial Friend Class frmMain
             If sInner(iTemp3) = "" Then Continue For
             sTags2 = Split(sTagsIn(iTemp3), ",")
 
-            ' A count of -1 sets the limit to 1, which the exit test below treats as no limit, so
-            ' every matching item is listed. Otherwise the limit is Count minus the wanted number.
+            ' A count of -1 sets the limit to 0, so every matching item is listed. Otherwise the
+            ' limit is Count minus the wanted number.
             ' For example, 10 items with a count of 3 give 7, so items 10, 9 and 8 (the newest)
             ' are taken. A count at or above the item total lists every item.
             If iCounts(iTemp3) = -1 Then
-                iMaxNews = 1
+                iMaxNews = 0
             Else
                 iMaxNews = colNewsItems.Count - iCounts(iTemp3)
             End If
             For iTemp = colNewsItems.Count To 1 Step -1
                 ' Items are walked newest first, because the list is sorted ascending by date.
-                If Not (iTemp > iMaxNews Or iMaxNews = 1) Then Exit For
+                If Not (iTemp > iMaxNews) Then Exit For
                 cNewsItem = colNewsItems(iTemp)
                 Dim ftempxxxx As Boolean = True
                 ' An empty tag setting lets every item through.
@@ -221,8 +221,8 @@ Partial Friend Class frmMain
                         End If
                     Next
                     ' A non-matching item lowers the limit by one, widening the window by one
-                    ' older item, so the wanted number of tagged items is still sought. With a
-                    ' limit of 1 this drops to 0, and every remaining item still passes.
+                    ' older item, so the wanted number of tagged items is still sought. With no
+                    ' limit this drops below 0, and every remaining item still passes.
                     If ftempxxxx = False Then iMaxNews -= 1
                 End If
 

@@ -1,7 +1,8 @@
 Public Class ContentCreatorTests
     <Fact>
     Sub NewsItemsAreCreatedTaggedAndSummarised()
-        Dim p As String = NewProject("",
+        ' The news templates keep their source's extension; a first summary row lists only the newest item.
+        Dim p As String = NewProject("Ext_news0000=.php" & vbLf & "CC1_INCFILE_1=latest.inc" & vbLf & "CC1_OUTER_1=outer.txt" & vbLf & "CC1_INNER_1=inner.txt" & vbLf & "CC1_TAGS_1=" & vbLf & "CC1_COUNT_1=1" & vbLf,
             "Templates/news0000.template", "[include=header_news0000.inc][include=content_news0000.inc]",
             "Includes/header_news0000.inc", "<title>$NewsBareTitle$</title>",
             "Includes/content_news0000.inc", "<h1>$NewsTitle$</h1>$NewsDate$ $NewsStory$ $NewsTags$",
@@ -18,12 +19,13 @@ Public Class ContentCreatorTests
                                     cc.txtTitle.Text = "Second" : cc.txtStory.Text = "Story two" : cc.txtTags.Text = "b" : cc.txtDate.Text = "02 February, 2026"
                                     cc.cmdGen.PerformClick()
                                     cc.cmdChooseTags.PerformClick()
+                                    cc.cmdChooseTags.PerformClick()
                                     Picked = cc.txtTags.Text
                                     cc.cmdExit.PerformClick()
                                 End Sub),
             New Action(Of Form)(Sub(x)
                                     Dim le As frmContentLineEdit = x
-                                    le.txtIncludeFile.Text = "news_list.inc" : le.txtOuterTemplate.Text = "outer.txt" : le.txtInnerTemplate.Text = "inner.txt" : le.txtCount.Text = "10"
+                                    le.txtIncludeFile.Text = "news_list.inc" : le.txtOuterTemplate.Text = "outer.txt" : le.txtInnerTemplate.Text = "inner.txt" : le.txtCount.Text = "-1"
                                     le.cmdSave.PerformClick()
                                 End Sub),
             "OK", "OK",
@@ -32,13 +34,14 @@ Public Class ContentCreatorTests
                                     Assert.Equal({"a", "b"}, pt.List1.Items.Cast(Of String).ToArray)
                                     pt.List1.SetSelected(1, True)
                                     pt.cmdOK.PerformClick()
-                                End Sub))
+                                End Sub), "Cancel")
         Assert.Contains("news0002.template generated", Shown(3))
         Assert.Equal("b", Picked)
         Assert.Contains("<!-- title -->Second<!-- end title -->", ReadOut(p, "Includes/content_news0002.inc"))
         Assert.Equal("<title>First</title>", ReadOut(p, "Includes/header_news0001.inc"))
         Assert.Equal("[include=header_news0002.inc][include=content_news0002.inc]", ReadOut(p, "Templates/news0002.template"))
-        Assert.Equal("<ul><li>0002 Second news0002.html</li><li>0001 First news0001.html</li></ul>", ReadOut(p, "Includes/news_list.inc"))
+        Assert.Equal("<ul><li>0002 Second news0002.php</li><li>0001 First news0001.php</li></ul>", ReadOut(p, "Includes/news_list.inc"))
+        Assert.Equal("<ul><li>0002 Second news0002.php</li></ul>", ReadOut(p, "Includes/latest.inc"))
         f.Dispose()
     End Sub
 End Class

@@ -1,5 +1,5 @@
 Public Class MainWindowTests
-    Private Const Page As String = "[Tags=news,home][include=header_main.inc]<body>apple apple banana banana cherry</body>"
+    Private Const Page As String = "[Tags=news,home][include=header_main.inc]<body>apple apple apple apple banana banana cherry</body>"
 
     <Fact>
     Sub TemplateListRescansFiltersAndShowsTheSelectedPage()
@@ -38,14 +38,14 @@ Public Class MainWindowTests
 
     <Fact>
     Sub ExtensionIsSetAndClearedForSelectedTemplates()
-        Dim p As String = NewProject("", "Templates/a.template", "A")
+        Dim p As String = NewProject("", "Templates/blog/a.template", "A")
         Dim f As frmMain = OpenMain(p)
-        SelectItems(f, "a")
+        SelectItems(f, "blog/a")
         f.txtExt.Text = ".php"
         f.cmdSetExt.PerformClick()
         Assert.Contains("Ext_a=.php", File.ReadAllText(p))
         CallPrivate(f, "Generate", True)
-        Assert.Equal("A", ReadOut(p, "a.php"))
+        Assert.Equal("A", ReadOut(p, "blog/a.php"))
         f.cmdClearExt.PerformClick()
         Assert.DoesNotContain("Ext_a", File.ReadAllText(p))
         f.Dispose()
@@ -59,9 +59,9 @@ Public Class MainWindowTests
         f.cmdSuggest.PerformClick()
         Assert.Equal("apple,banana", f.txtSuggested.Text)
         f.Button3.PerformClick()
-        Assert.StartsWith("apple,banana", f.txtSuggested.Text)
+        Assert.Equal("apple,banana,cherry", f.txtSuggested.Text)
         f.cmdSetKwd.PerformClick()
-        Assert.Contains("<title>T</title>" & vbCrLf & vbCrLf & "    <META name=""keywords"" content=""apple,banana"">", ReadOut(p, "Includes/header_main.inc"))
+        Assert.Contains("<title>T</title>" & vbCrLf & vbCrLf & "    <META name=""keywords"" content=""apple,banana,cherry"">", ReadOut(p, "Includes/header_main.inc"))
         f.txtSuggested.Text = "pear"
         f.chkRename.Checked = True
         f.cmdSetKwd.PerformClick()
@@ -145,6 +145,7 @@ Public Class MainWindowTests
                               End Sub)
         Assert.Contains("yGen2 2.0.1", Shown(0))
         Assert.Contains("/AUTO project.ygen2", Shown(1))
+        Assert.DoesNotContain("Usage: Usage", Shown(1))
         f.mnuYgenSite.PerformClick()
         Assert.Contains("http://www.softwaremaker.example/yGen2.html", OpenedFiles())
         f.Dispose()
