@@ -220,6 +220,7 @@ Partial Class frmEditor
         'RichTextBox1
         '
         Me.RichTextBox1.AcceptsTab = True
+        Me.RichTextBox1.AllowDrop = True
         Me.RichTextBox1.DetectUrls = False
         Me.RichTextBox1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.RichTextBox1.Font = New System.Drawing.Font("Segoe UI", 10.2!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

@@ -630,7 +630,7 @@ L0:
         If ColorDialog1.ShowDialog() = DialogResult.OK Then
             Dim c As Color = ColorDialog1.Color
             Dim Colourstring As String
-            Colourstring = "#" & Hex(CShort(c.R)) & Hex(CShort(c.G)) & Hex(CShort(c.B))
+            Colourstring = "#" & c.R.ToString("X2") & c.G.ToString("X2") & c.B.ToString("X2")
             RichTextBox1.SelectedText = "<font color = '" & Colourstring & "'>" & RichTextBox1.SelectedText & "</font>"
             RichTextBox1.Focus()
             UpdateMarkup()

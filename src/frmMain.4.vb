@@ -524,6 +524,8 @@ ErrHand:
 
         Dim TempEditor As frmEditor
         Dim s As String = IO.Path.Combine(cPaths.GetTemplatePath, CStr(Me.ListView1.FocusedItem.Tag))
+        ' Parsed first, so a new editor's Vars menu lists this page's variables.
+        cGen.ParseTemplateFile(s, True)
         If colEditing.Contains(s) Then
             TempEditor = colEditing(s)
             TempEditor.Show()
@@ -539,7 +541,6 @@ ErrHand:
             TempEditor.LoadFile(s)
             TempEditor.Show()
         End If
-        cGen.ParseTemplateFile(s, True)
     End Sub
 
     Public Sub Editor_CompileAndPreview(ByVal TemplateFilename As String)

@@ -64,7 +64,8 @@ Namespace Lorbeto
         End Function
 
         Public Function AddForwardSlashIfMissing(ByVal Url As String) As String
-            Return If(Url.EndsWith("/"), Url, Url & "/")
+            ' Nothing counts as "", as in Visual Basic's own string functions.
+            Return If(Strings.Right(Url, 1) = "/", Url, Url & "/")
         End Function
 
         ' The text of a file, its encoding taken from its byte-order mark; a missing file gives "".

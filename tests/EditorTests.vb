@@ -3,12 +3,17 @@ Public Class EditorTests
         Dim p As String = NewProject("", {"Templates/a.template", Template, "Includes/head.inc", "H"}.Concat(Files).ToArray)
         f = OpenMain(p)
         colEditing.Clear()
-        f.cmdGenAll.PerformClick()
-        SelectItems(f, "a")
-        CallPrivate(f, "Listview1_DoubleClick", f.ListView1, EventArgs.Empty)
-        Dim ed As frmEditor = colEditing(1)
+        ' As at start, before any Generate.
+        WebSiteUrl = Nothing
+        Dim ed As frmEditor = EditTemplate(f, "a")
         Assert.True(ed.Visible)
         Return ed
+    End Function
+
+    Private Shared Function EditTemplate(ByVal f As frmMain, ByVal Name As String) As frmEditor
+        SelectItems(f, Name)
+        CallPrivate(f, "Listview1_DoubleClick", f.ListView1, EventArgs.Empty)
+        Return colEditing(colEditing.Count)
     End Function
 
     Private Shared Sub Caret(ByVal ed As frmEditor, ByVal Find As String, ByVal Length As Integer)
@@ -18,7 +23,8 @@ Public Class EditorTests
     <Fact>
     Sub EditorColoursFormatsInsertsAndSaves()
         Dim f As frmMain = Nothing
-        Dim ed As frmEditor = OpenEditor(f, "[include=head.inc][var v=1]word")
+        Dim ed As frmEditor = OpenEditor(f, "[include=head.inc][var v=1]word $PAGEURL", "Templates/b.template", "[var other=1]b")
+        Assert.Equal("Hword a.html", ReadOut(modConst.ProjectFile, "a.html"))
         Caret(ed, "head", 0)
         Assert.Equal(IncludeColour.ToArgb, ed.RichTextBox1.SelectionColor.ToArgb)
         Caret(ed, "v=1", 0)
@@ -26,9 +32,9 @@ Public Class EditorTests
         Caret(ed, "word", 4)
         ed.tsbBold.PerformClick()
         Caret(ed, "word", 4)
+        ed.ColorDialog1.Color = Color.Red
         Answering(Sub() ed.tsbColour.PerformClick(), "OK")
-        Assert.Contains("<b><font color = '#", ed.RichTextBox1.Text)
-        Assert.Contains("'>word</font></b>", ed.RichTextBox1.Text)
+        Assert.Contains("<b><font color = '#FF0000'>word</font></b>", ed.RichTextBox1.Text)
         ed.RichTextBox1.Select(0, 0)
         Answering(Sub() ed.TableWizardToolStripMenuItem.PerformClick(), "OK")
         Assert.True(Usable(ed))
@@ -40,6 +46,8 @@ Public Class EditorTests
         ed.ToolStripButton1.PerformClick()
         CType(ed.tssVars.DropDownItems(0), ToolStripMenuItem).PerformClick()
         Assert.StartsWith("[includeif VARNAME,IfSet.inc,(IfNotSet.inc)][var X=Value][v][include=head.inc]<table", ed.RichTextBox1.Text)
+        Assert.Equal("other", EditTemplate(f, "b").tssVars.DropDownItems.Cast(Of ToolStripItem).Single.Text)
+        Assert.True(ed.RichTextBox1.AllowDrop)
         Dim Drop As New DataObject(DataFormats.FileDrop, {Path.Combine(cPaths.ProjectPath, "images", "a.png"), Path.Combine(cPaths.ProjectPath, "doc.pdf")})
         ed.RichTextBox1.Select(0, 0)
         CallPrivate(ed, "RichTextBox1_DragDrop", ed.RichTextBox1, New DragEventArgs(Drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
@@ -48,7 +56,7 @@ Public Class EditorTests
         Assert.Contains("<Table> 1  </Table> 1", Shown.Single)
         Dim Text As String = ed.RichTextBox1.Text
         CallPrivate(ed, "cmdSave_Click", ed.cmdSave, EventArgs.Empty)
-        Assert.Equal(0, colEditing.Count)
+        Assert.False(colEditing.Contains(Path.Combine(cPaths.GetTemplatePath, "a.template")))
         Assert.False(ed.Visible)
         Assert.Equal(Text, ReadOut(modConst.ProjectFile, "Templates/a.template"))
         f.Dispose()
