@@ -11,8 +11,8 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
-    ''' Runs the program, and xdotool with XdoArgs while it runs; the program must end by itself
-    ''' with exit code 0 and no exception.
+    ''' Runs the program, and xdotool's search of its visible windows with XdoArgs while it runs;
+    ''' the program must end by itself with exit code 0 and no exception.
     ''' </summary>
     Private Shared Sub RunProgram(ByVal DataFolder As String, ByVal Args As String, Optional ByVal XdoArgs As String = "")
         Dim psi As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "yGen2.exe") & """ " & Args)
@@ -22,7 +22,7 @@ Public Class StartTests
         Using proc As Process = Process.Start(psi)
             Dim err = proc.StandardError.ReadToEndAsync
             If XdoArgs <> "" Then
-                Using xdo As Process = Process.Start("xdotool", XdoArgs)
+                Using xdo As Process = Process.Start("xdotool", "search --sync --onlyvisible --pid " & proc.Id & " " & XdoArgs)
                     If Not xdo.WaitForExit(30000) Then xdo.Kill()
                 End Using
             End If
@@ -43,7 +43,7 @@ Public Class StartTests
         ' Without the windows released first, about every other quit ended in an exception.
         For i As Integer = 1 To 3
             File.WriteAllText(p, "")
-            RunProgram(Data, """" & p & """", "search --sync --onlyvisible --name ^Exit$ sleep 1 mousemove --window %1 5 5 click 1")
+            RunProgram(Data, """" & p & """", "--name ^Exit$ sleep 1 mousemove --window %1 5 5 click 1")
             Assert.Contains("ProjectTitle=", File.ReadAllText(p))
         Next
     End Sub
