@@ -262,8 +262,8 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         If InStr(TemplateData, "$") > 0 Then
             TemplateData = Replace(TemplateData, "$GENERATOR", "yGen " & cSubs.AppVersion, , , vbBinaryCompare)
             TemplateData = Replace(TemplateData, "$AUTHOR", "yGen User", , , vbBinaryCompare)
-            TemplateData = Replace(TemplateData, "$FILECREATE", Format(cFile.FileDate(InputFilename), "yyyyMMdd") & ";" & Format(cFile.FileDate(InputFilename), "HHMM0000"), , , vbBinaryCompare)
-            TemplateData = Replace(TemplateData, "$FILECHANGE", Format(Now, "yyyyMMdd") & ";" & Format(Now, "HHMM0000"), , , vbBinaryCompare)
+            TemplateData = Replace(TemplateData, "$FILECREATE", Format(cFile.FileDate(InputFilename), "yyyyMMdd") & ";" & Format(cFile.FileDate(InputFilename), "HHmm0000"), , , vbBinaryCompare)
+            TemplateData = Replace(TemplateData, "$FILECHANGE", Format(Now, "yyyyMMdd") & ";" & Format(Now, "HHmm0000"), , , vbBinaryCompare)
             TemplateData = Replace(TemplateData, "$SHORTDATE", Format(Now, "d/MMM/yyyy"), , , vbBinaryCompare)
             TemplateData = Replace(TemplateData, "$LONGDATE", Format(Now, "MMMM d, yyyy"), , , vbBinaryCompare)
             TemplateData = Replace(TemplateData, "$BASEURL", WebSiteUrl, , , vbBinaryCompare)
@@ -444,7 +444,9 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         If strText = "" Then Return ""
 
         Dim iStart As Integer = InStr(strText, OpenBracket)
-        Dim iEnd As Integer = InStr(strText, CloseBracket)
+        ' The first closing bracket is sought from the first opening one, so a stray closing
+        ' bracket before it does not end the search.
+        Dim iEnd As Integer = InStr(Math.Max(iStart, 1), strText, CloseBracket)
         Dim strVar As String
         Dim TrimChars As Char() = {CChar(OpenBracket), CChar(CloseBracket)}
 
@@ -458,12 +460,14 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
             ' Mid leaves the opening bracket at the front, so it is trimmed off here.
             strVar = strVar.Trim(TrimChars)
 
+            ' The reference is replaced as written, spaces inside the brackets included, so
+            ' "[name ]" is replaced too.
             If cVars.Contains(strVar) Then
-                strText = Replace(strText, OpenBracket & strVar & CloseBracket, cVars(strVar).value, , , vbBinaryCompare)
+                strText = Replace(strText, Mid(strText, iStart, iEnd - iStart + 1), cVars(strVar).value, , , vbBinaryCompare)
                 iStart = InStr(iStart, strText, OpenBracket)
 
             ElseIf colGlobals.Contains(strVar) Then
-                strText = Replace(strText, OpenBracket & strVar & CloseBracket, colGlobals(strVar).value, , , vbBinaryCompare)
+                strText = Replace(strText, Mid(strText, iStart, iEnd - iStart + 1), colGlobals(strVar).value, , , vbBinaryCompare)
                 iStart = InStr(iStart, strText, OpenBracket)
             Else
                 iStart = InStr(iEnd, strText, OpenBracket)

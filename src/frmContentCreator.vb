@@ -34,6 +34,12 @@ Partial Friend Class frmContentCreator
     End Sub
 
     Private Sub cmdGen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdGen.Click
+        ' The new number goes where 0000 stands in the include name; without it there is no free
+        ' name to find.
+        If InStr(txtSourceInclude.Text, "0000") = 0 Then
+            MsgBox("The source include name must contain 0000")
+            Exit Sub
+        End If
         Dim SaveNum As Short
         SaveNum = CurrentCCNumber
         ' Stores the current set before generating. The number saved here is the one from before
@@ -253,6 +259,7 @@ perr:
             LI.SubItems(4).Text = ns.txtCount.Text
             EditListItem = True
         End If
+        ns.Dispose()
     End Function
 
     Private Sub cmdRemove_Click(sender As Object, e As EventArgs) Handles cmdRemove.Click

@@ -147,6 +147,11 @@ L0:
                         ' with underline.
                         TB.SelectionFont = LinkFont
                     End If
+                Else
+                    ' No ">" follows, so this tag cannot be closed either; it ends the loop with
+                    ' the warning.
+                    LoopLimit = True
+                    newloc = 0
                 End If
             End If
         Loop Until newloc = 0
@@ -190,6 +195,7 @@ L0:
                 Dim FoundLoc As Integer = InStr(CurrentLoc + 1, TB.Text, EndString, CompareMethod.Text)
                 If FoundLoc > 0 Then
                     'got a pair
+                    Scolor = ""
                     Dim FontString As String = Mid(TB.Text, CurrentLoc, EndLoc - CurrentLoc)
                     ' This cuts "<font" and keeps the attributes up to, but not including, ">".
                     FontString = Mid(FontString, Len(SearchString) + 1)
@@ -355,12 +361,12 @@ L0:
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
         'compile method save & exit
         Try
-            SaveCurrent()
+            If Not SaveCurrent() Then Exit Sub
             RaiseEvent Finished(CurrentFilename)
         Catch ex As Exception
 
         End Try
-        ' Errors from Finished handlers are discarded, and the form hides regardless.
+        ' Errors from Finished handlers are discarded, and the form hides regardless of them.
         Me.Hide()
         Application.DoEvents()
     End Sub
@@ -412,9 +418,10 @@ L0:
             RTB.Font = RichTextBox1.Font
             RTB.Rtf = RichTextBox1.Rtf
             RTB.Select(0, Len(RTB.Text)) 'select everything
-            ' Only colour is reset here. Bold and underline applied by earlier runs stay in the
-            ' RTF and carry over.
+            ' Colour and font are reset here, so bold and underline from earlier runs go where
+            ' their tags have gone.
             RTB.SelectionColor = SystemColors.WindowText 'de-colour everything
+            RTB.SelectionFont = RTB.Font
             ' Later passes overwrite the colour of earlier ones where spans overlap. Links
             ' therefore win over font colours, and comments, marked last, turn everything inside
             ' "<!-- -->" gray.
@@ -438,6 +445,7 @@ L0:
             'Update back to Rich
             Dim TextLength As Integer = RichTextBox1.TextLength
             RichTextBox1.Rtf = RTB.Rtf
+            RTB.Dispose()
             ' Under Mono the Rtf round trip adds empty lines at the end; they are taken off again.
             If RichTextBox1.TextLength > TextLength Then RichTextBox1.Select(TextLength, RichTextBox1.TextLength - TextLength) : RichTextBox1.SelectedText = ""
 
@@ -473,7 +481,7 @@ L0:
                 LoadFilename = Replace(LoadFilename, "\", "/")
                 ' Image extensions get an img tag and every other file a link, with the file name
                 ' as alt or title text.
-                If InStr(1, ".jpg.png.gif", clsShared.cFile.ExtOnly(LoadFilename), CompareMethod.Text) > 0 Then
+                If clsShared.cFile.ExtOnly(LoadFilename) <> "" AndAlso InStr(1, ".jpg.png.gif", clsShared.cFile.ExtOnly(LoadFilename), CompareMethod.Text) > 0 Then
                     'picture
                     RichTextBox1.SelectedText = Replace(Replace("<img src='@' alt='#'>" & vbCrLf, "@", LoadFilename), "#", clsShared.cFile.FileOnly(LoadFilename))
                 Else
@@ -672,17 +680,17 @@ L0:
     End Sub
 
     Private Sub Editor_CompileAndPreview(ByVal Filename As String)
-        SaveCurrent()
+        If Not SaveCurrent() Then Exit Sub
         RaiseEvent CompileAndPreview(CurrentFilename)
     End Sub
 
     Private Sub Editor_Compile(ByVal Filename As String)
-        SaveCurrent()
+        If Not SaveCurrent() Then Exit Sub
         RaiseEvent Compile(CurrentFilename)
     End Sub
 
     Private Sub cmdPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPreview.Click
-        SaveCurrent()
+        If Not SaveCurrent() Then Exit Sub
         RaiseEvent CompileAndPreview(CurrentFilename)
     End Sub
 
@@ -892,8 +900,9 @@ L0:
             Dim Thetext As String
             Thetext = RichTextBox1.Text
             Dim TargetLoc As Integer = SearchLoc
-            ' With no previous match, the backward search starts from the end of the text.
-            If SearchLoc = 0 Then SearchLoc = Len(Thetext)
+            ' With no previous match, the backward search starts from the end of the text, so a
+            ' match ending at the last character is found.
+            If SearchLoc = 0 Then SearchLoc = Len(Thetext) + 1
             If SearchLoc > Len(SearchString) Then
                 If CaseSensitive Then
                     ' Starting at SearchLoc - 1 keeps the current match from being found again.
@@ -932,9 +941,9 @@ L0:
 
     Private Sub Find_DoReplace(ByVal SearchString As String, ByVal ReplaceWith As String, ByVal Sensitive As Boolean) Handles Find.DoReplace
         On Error GoTo L0
-        ' After ReplaceAt the replacement is selected, so starting at SelectionStart + 2 (1-based)
-        ' skips its first character and does not match it again.
-        Dim SearchLoc As Integer = RichTextBox1.SelectionStart + 1
+        ' After ReplaceAt the replacement is selected, so the search starts after the selection
+        ' and does not match it again. With nothing selected it starts at the caret.
+        Dim SearchLoc As Integer = RichTextBox1.SelectionStart + RichTextBox1.SelectionLength
         Dim OldLoc As Integer = SearchLoc
         If Sensitive Then
             SearchLoc = InStr(SearchLoc + 1, RichTextBox1.Text, SearchString, CompareMethod.Binary)
@@ -945,9 +954,9 @@ L0:
         If SearchLoc > 0 Then
             ReplaceAt((SearchLoc - 1), SearchString, ReplaceWith)
         Else
-            ' The recursive call runs with the caret at 0, so OldLoc is 1 and it cannot ask a
+            ' The recursive call runs with the caret at 0, so OldLoc is 0 and it cannot ask a
             ' second time.
-            If OldLoc > 2 Then
+            If OldLoc > 0 Then
                 If MsgBox("Search string not found. Start at top?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     RichTextBox1.Select(0, 0)
                     Find_DoReplace(SearchString, ReplaceWith, Sensitive)
@@ -994,8 +1003,9 @@ L0:
             Else
                 SearchLoc = InStr(SearchLoc + ReplaceLen, RichTextBox1.Text, SearchString, CompareMethod.Text)
             End If
-            ' InStr returns 0 when nothing more is found, which ends the loop.
-            If SearchLoc <= OldLoc Then Exit Do
+            ' InStr returns 0 when nothing more is found, which ends the loop. An empty
+            ' replacement can leave the next match at the same place.
+            If SearchLoc < OldLoc Then Exit Do
         Loop
         RichTextBox1.Select(0, 0)
         Exit Sub
@@ -1018,7 +1028,7 @@ L0:
     End Sub
 
     Private Sub cmdGenerate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGenerate.Click
-        SaveCurrent()
+        If Not SaveCurrent() Then Exit Sub
         RaiseEvent Compile(CurrentFilename)
     End Sub
 
@@ -1040,16 +1050,16 @@ L0:
     Private Function ConvertHexToColour(ByVal Colourstring As String) As System.Drawing.Color
         Try
             ' The string splits into three equal parts. Example: "ff8000" gives 255, 128, 0. "f80"
-            ' gives each digit a leading 0, so R=&H0F=15, G=8, B=0. Invalid hex returns
+            ' doubles each digit, so R=&HFF=255, G=&H88=136, B=0. Invalid hex returns
             ' WindowText.
             Dim rlen As Integer = Colourstring.Length \ 3
             Dim rstring As String = Colourstring.Substring(0, rlen)
             Dim gstring As String = Colourstring.Substring(rlen, rlen)
             Dim bstring As String = Colourstring.Substring(rlen * 2, rlen)
             If rlen = 1 Then
-                rstring = "0" & rstring
-                gstring = "0" & gstring
-                bstring = "0" & bstring
+                rstring = rstring & rstring
+                gstring = gstring & gstring
+                bstring = bstring & bstring
             End If
             Dim r As Integer = CInt("&H" & rstring)
             Dim g As Integer = CInt("&H" & gstring)
@@ -1074,14 +1084,14 @@ L0:
         FormatSelected(RichTextBox1, "[" & sender.tag, "]")
     End Sub
 
-    Private Sub SaveCurrent()
+    Private Function SaveCurrent() As Boolean
         Try
-            clsShared.cFile.WriteTextFile(CurrentFilename, RichTextBox1.Text, False)
-            ' LoadedVersion is updated only after the write returns, so a failed save keeps the
-            ' exit prompt.
-            LoadedVersion = RichTextBox1.Text
+            SaveCurrent = clsShared.cFile.WriteTextFile(CurrentFilename, RichTextBox1.Text, False)
         Catch ex As Exception
             clsShared.cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
-    End Sub
+        ' LoadedVersion is updated only after the write succeeds, so a failed save keeps the exit
+        ' prompt. The user is told, and the callers stop.
+        If SaveCurrent Then LoadedVersion = RichTextBox1.Text Else MsgBox("Could not save " & CurrentFilename)
+    End Function
 End Class

@@ -425,6 +425,7 @@ Partial Friend Class frmMain
 			ProjectFile = Replace(My.Application.CommandLineArgs.Item(0), Chr(34), "")
             If Not clsShared.cFile.FileExists(ProjectFile) Then
                 MsgBox("Could not find " & ProjectFile)
+                ProjectFile = ""
             Else
                 splash.lblStatus.Text = "Loading " & clsShared.cFile.FileOnly(ProjectFile)
                 Application.DoEvents()

@@ -200,9 +200,9 @@ ErrHand:
                 If Trim(str) = "" Then Continue For
 
                 ' With more than one line, the first line is the version as
-                ' major.minor[.rev[.build]] and the second is the URL. Missing rev and build
-                ' become "0". "@@@" in the URL becomes the version without dots, so "2.1.5" gives
-                ' "215".
+                ' major.minor[.rev[.build]] and the second is the URL. Missing minor, rev and
+                ' build become "0". "@@@" in the URL becomes the version without dots, so
+                ' "2.1.5" gives "215".
                 If InStr(str, vbCr) > 0 Then
                     'Extract the url and file from the details file
                     Dim arr1() As String = Split(str, vbCrLf)
@@ -210,7 +210,11 @@ ErrHand:
                     Dim arr11() As String = Split(tmp1, ".")
 
                     AppMajor = arr11(0)
-                    AppMinor = arr11(1)
+                    If UBound(arr11) > 0 Then
+                        AppMinor = arr11(1)
+                    Else
+                        AppMinor = 0
+                    End If
                     If UBound(arr11) > 1 Then
                         AppRev = arr11(2)
                     Else
@@ -224,8 +228,10 @@ ErrHand:
                     s = Trim(arr1(1))
                     s = Replace(s, "@@@", Replace(tmp1, ".", ""))
                 Else
+                    ' A single line has no version, so none is kept from the record before.
                     tmp1 = str
                     s = ""
+                    AppMajor = "" : AppMinor = "" : AppRev = "" : AppBuild = ""
                 End If
 
                 'Replace all the skeleton tags in strOutput
@@ -348,6 +354,7 @@ ErrHand:
         Try
             HandleCssMenu(e.ClickedItem)
         Catch ex As Exception
+            cLog.AddAction(ex, System.Reflection.MethodBase.GetCurrentMethod)
         End Try
     End Sub
 
@@ -362,7 +369,7 @@ ErrHand:
 
     ''' <summary>
     ''' Cancelling the file dialog restores the previous ProjectFile. Cancelling settings clears the
-    ''' new project and empties ProjectFile.
+    ''' new project, empties ProjectFile and shows no project.
     ''' </summary>
     Public Sub mnuNewProject_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuNewProject.Click
         If ProjectLoaded Then SaveCurrentProject()
@@ -388,6 +395,7 @@ ErrHand:
         Else
             cGen.ClearProject()
             ProjectFile = ""
+            DisplayProject()
         End If
     End Sub
 
@@ -585,7 +593,7 @@ ErrHand:
 
     Private Sub txtProjTitle_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtProjTitle.Enter, TextBox1.Enter
         On Error Resume Next
-        cText.HighlightText(Me.txtProjTitle)
+        cText.HighlightText(eventSender)
     End Sub
 
     Private Sub DisplayProject()

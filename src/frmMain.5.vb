@@ -25,8 +25,8 @@ Partial Friend Class frmMain
             End If
         End If
 
-        cLog.WriteActionsToLog()
         cLog.AddAction("Program end")
+        cLog.WriteActionsToLog()
         ' Hiding and pumping messages lets the window disappear before the update file is started
         ' and the process ends.
         Me.Hide() 'hide this window asap
@@ -58,6 +58,8 @@ Partial Friend Class frmMain
             ShowSettings = True
             DisplayProject() 'Display options
         End If
+        RemoveHandler SetForm.CheckForUpdate, AddressOf SetForm_CheckForUpdate
+        SetForm.Dispose()
     End Function
 
     Private Sub SaveCurrentProject()
@@ -205,7 +207,7 @@ eTrap:
                 ctrlItem.Enabled = True
             End If
             If TypeOf ctrlItem Is TextBox Then 'if you use .enabled with these, they will never flash on the screen...
-                ctrlItem.Readonly = True
+                ctrlItem.Readonly = False
             End If
         Next
         Me.ResumeLayout()
@@ -236,7 +238,7 @@ eTrap:
                 ctrlItem.Enabled = False
             End If
             If TypeOf ctrlItem Is TextBox Then 'if you use .enabled with these, they will never flash on the screen...
-                ctrlItem.readonly = False
+                ctrlItem.readonly = True
             End If
         Next
         Me.ResumeLayout()

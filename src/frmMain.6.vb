@@ -78,7 +78,8 @@ Partial Friend Class frmMain
                 iPos2 = InStr(sTempNewsInc, "<!-- " & sDateTag & " -->", CompareMethod.Binary)
                 If iPos2 > 0 Then
                     iPos3 = InStr(iPos2, sTempNewsInc, "<!-- end " & sDateTag & " -->", CompareMethod.Binary)
-                    DateText = Mid(sTempNewsInc, iPos2 + 13, iPos3 - (iPos2 + 13))
+                    ' With no end marker the date is left empty, like a date that does not parse.
+                    If iPos3 > 0 Then DateText = Mid(sTempNewsInc, iPos2 + 13, iPos3 - (iPos2 + 13)) Else DateText = ""
                     cNewsItem.strDate = DateText
                     ' Drops everything up to "pm" (lowercase only) plus one more character. The
                     ' trimmed text is what later fills $NewsDate$, not the raw DateText.

@@ -142,8 +142,10 @@ Friend Class frmReplace
 
       cFile.LoadTextFile(d, sCode, False)
 
+      ' Only a wildcard in the search string starts pattern matching; without one, an asterisk in
+      ' the replacement is plain text.
       If chkWildCard.CheckState = System.Windows.Forms.CheckState.Checked And
-          (InStr(s, "*") > 0 Or InStr(t, "*") > 0) Then
+          InStr(s, "*") > 0 Then
         'Pattern matching time!
         'Only one asterisk in each so it's not too complicated
         'and we don't need to worry about allowing multiple asterisks
@@ -165,7 +167,9 @@ Friend Class frmReplace
           End If
         End If
         v = InStr(t, "*")
-        If v = 1 Or v = Len(t) Then
+        ' Only a wildcard that is there can be first or last; an empty replacement deletes the
+        ' matches.
+        If v = 1 Or (v > 0 And v = Len(t)) Then
           cSubs.NormalMouse()
           MsgBox("Wildcard cannot be first or last character in replace string")
           Exit Sub
@@ -202,7 +206,8 @@ Friend Class frmReplace
             'This is why we don't support multiple wildcards in one line
             sSearch = Mid(sCode, y, z - y)
             sOldStr = sAsterLeft & sSearch & sAsterRight
-            sNewStr = sNewAsterLeft & sSearch & sNewAsterRight
+            ' A replacement without a wildcard replaces the whole match as typed.
+            If v > 0 Then sNewStr = sNewAsterLeft & sSearch & sNewAsterRight Else sNewStr = t
 
             If WithReplace Then
               ' This replaces every occurrence of this exact match in the file, ignoring case, not
@@ -218,7 +223,9 @@ Friend Class frmReplace
             ' the scan stops.
             Exit While
           End If
-          w = InStr(w + Len(t), sCode, sAsterLeft, CompareMethod.Binary)
+          ' The next search starts after this match, or after its replacement, and ignores case
+          ' like the first.
+          w = InStr(w + Len(If(WithReplace, sNewStr, sOldStr)), sCode, sAsterLeft, CompareMethod.Text)
         End While
 
       Else

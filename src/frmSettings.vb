@@ -59,11 +59,13 @@ Friend Class frmSettings
         Dim frmProxy = New Spacejock.frmProxy(clsShared.cSettings, clsShared.cLog)
         clsShared.cLang.TranslateForm(frmProxy)
         frmProxy.ShowDialog()
+        frmProxy.Dispose()
     End Sub
 
     Private Sub cmdSetupVersions_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles cmdSetupVersions.Click
 		Dim f As New frmExternalIncludes
 		f.ShowDialog()
+		f.Dispose()
 	End Sub
 
     Private Sub frmSettings_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load

@@ -5,7 +5,9 @@ Friend Class frmTableBuilder
     Public TableString As String
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
-        ' Hidden rather than closed, so the caller can still read Cancelled and TableString.
+        ' Hidden rather than closed, so the caller can still read Cancelled and TableString. Set
+        ' here too, because Load does not run again when the form is shown again.
+        Cancelled = True
         Me.Hide()
         Me.DialogResult = DialogResult.Cancel
         Application.DoEvents()
@@ -37,6 +39,8 @@ Friend Class frmTableBuilder
         Dim lngR As Short
 
         strTableCreate = "<table " & txtTableSettings.Text & ">" & vbCrLf
+        ' A table built before, when the form is shown again, is not kept.
+        TableString = ""
         ' Counts come from the read-only boxes the sliders fill, minimum 1. For 2 rows and 3
         ' columns this gives two tr blocks of three td cells each.
         For lngR = 1 To CShort(Val(txtRows.Text))

@@ -55,6 +55,14 @@ Public Class EditorTests
         Dim Shown = Answering(Sub() ed.ValidateMarkupToolStripMenuItem.PerformClick())
         Assert.Contains("<Table> 1  </Table> 1", Shown.Single)
         Dim Text As String = ed.RichTextBox1.Text
+        ' A save that fails is reported and the editor stays open.
+        Dim Tpl As String = Path.Combine(cPaths.GetTemplatePath, "a.template")
+        File.Delete(Tpl)
+        Directory.CreateDirectory(Tpl)
+        Shown = Answering(Sub() CallPrivate(ed, "cmdSave_Click", ed.cmdSave, EventArgs.Empty))
+        Assert.Contains("Could not save", Shown.Single)
+        Assert.True(ed.Visible)
+        Directory.Delete(Tpl)
         CallPrivate(ed, "cmdSave_Click", ed.cmdSave, EventArgs.Empty)
         Assert.False(colEditing.Contains(Path.Combine(cPaths.GetTemplatePath, "a.template")))
         Assert.False(ed.Visible)
@@ -106,6 +114,27 @@ Public Class EditorTests
                               End Sub)
         Assert.Contains("$PAGEURL", Shown(0))
         Assert.Contains("Double-click includes", Shown(1))
+        ' Replace at the caret, then replace adjacent matches with nothing.
+        ed.RichTextBox1.Text = "ababab x"
+        ed.RichTextBox1.Select(0, 0)
+        Dim Texts As New List(Of String)
+        Answering(Sub() ed.FindF3ToolStripMenuItem.PerformClick(),
+            New Action(Of Form)(Sub(x)
+                                    Dim Find As Lorbeto.frmFind = x
+                                    Find.txtFind.Text = "ab"
+                                    Find.txtReplace.Text = "Z"
+                                    Find.cmdReplace.PerformClick()
+                                    Texts.Add(ed.RichTextBox1.Text)
+                                    Find.txtReplace.Text = ""
+                                    Find.cmdReplaceAll.PerformClick()
+                                    Texts.Add(ed.RichTextBox1.Text)
+                                    Find.cmdClose.PerformClick()
+                                End Sub))
+        Assert.Equal({"Zabab x", "Z x"}, Texts.ToArray)
+        ' A link start with no ">" after it is reported, not searched for ever.
+        ed.RichTextBox1.Text = "x <a href"
+        Shown = Answering(Sub() ed.cmdUpdateMarkup.PerformClick())
+        Assert.Contains("have not been closed", Shown.Single)
         f.Dispose()
     End Sub
 End Class

@@ -20,10 +20,12 @@ Public Class GenerateTests
         Dim Marker As String = Path.Combine(NewFolder(), "ran")
         Dim Script As String = Path.Combine(NewFolder(), "after.sh")
         WriteScript(Script, "touch '" & Marker & "'")
-        Dim p As String = NewProject("RunAfterCompile=" & Script & vbLf, "Templates/a.template", "[g]{h}", "yGen_Globals.txt", "g, global" & vbCrLf & "h, 2")
+        ' A stray "]" before the first name, a space inside the brackets, and the time in minutes.
+        Dim p As String = NewProject("RunAfterCompile=" & Script & vbLf, "Templates/a.template", "] [g]{h} [g ] $FILECHANGE", "yGen_Globals.txt", "g, global" & vbCrLf & "h, 2")
         Dim f As frmMain = OpenMain(p)
+        Dim Before As String = Format(Now, "yyyyMMdd;HHmm0000")
         f.cmdGenAll.PerformClick()
-        Assert.Equal("global2", ReadOut(p, "a.html"))
+        Assert.Contains(ReadOut(p, "a.html"), {"] global2 global " & Before, "] global2 global " & Format(Now, "yyyyMMdd;HHmm0000")})
         Assert.True(WaitForFile(Marker))
         f.Dispose()
     End Sub
@@ -43,7 +45,8 @@ Public Class GenerateTests
     <Fact>
     Sub VersionFilesAreWrittenFirstWhenSet()
         Dim p As String = NewProject("DoVersionsFirst=1" & vbLf,
-            "IniFiles.txt", "ver.inc, ver.tpl, app_current.txt, False" & vbLf,
+            "IniFiles.txt", "ver.inc, ver.tpl, app_current.txt, False" & vbLf & "one.inc, one.tpl, one_current.txt, False" & vbLf,
+            "one.tpl", "[$APPMAJOR.$APPMINOR] $FILE", "one_current.txt", "Single line",
             "ver.tpl", "v$APPMAJOR.$APPMINOR.$APPREVISION $URL $DETAILS",
             "app_current.txt", "2.1.5" & vbCrLf & "http://x.example/app@@@.zip",
             "app_details.txt", "Fixes",
@@ -51,6 +54,7 @@ Public Class GenerateTests
         Dim f As frmMain = OpenMain(p)
         f.cmdGenAll.PerformClick()
         Assert.Equal("v2.1.5 http://x.example/app215.zip Fixes", ReadOut(p, "a.html"))
+        Assert.Equal("[.] Single line", ReadOut(p, "Includes/one.inc"))
         f.Dispose()
     End Sub
 End Class

@@ -43,6 +43,10 @@ Public Class ProjectDialogTests
                                                                               Assert.Equal("pw", CObj(s).txtFTPPassword.Text)
                                                                               CObj(s).cmdExit.PerformClick()
                                                                           End Sub))
+        ' Cancelling a new project's settings leaves no project shown.
+        Answering(Sub() f.mnuNewProject.PerformClick(), Path.Combine(Folder, "other.ygen2"), "Cancel")
+        Assert.Equal("", modConst.ProjectFile)
+        Assert.False(f.mnuSaveProject.Enabled)
         f.Dispose()
     End Sub
 End Class

@@ -143,6 +143,7 @@ Module TestSupport
     Function Answering(ByVal Action As Action, ParamArray Answers As Object()) As List(Of String)
         Dim Shown As New List(Of String)
         Dim Seen As New Dictionary(Of Form, Date)
+        Dim Opened As New Dictionary(Of Form, Date)
         Dim Failure As Exception = Nothing
         Dim Timer As New Timer With {.Interval = 50}
         AddHandler Timer.Tick,
@@ -153,6 +154,12 @@ Module TestSupport
                     If Seen.ContainsKey(frm) Then
                         If (Now - Seen(frm)).TotalSeconds > 20 Then frm.Close()
                         Continue For
+                    End If
+                    ' Mono's file dialog makes thumbnails on a thread that a quick answer deadlocks
+                    ' with, so a file dialog is answered once it has been open for a second.
+                    If AllControls(frm).Any(Function(c) c.GetType.Name = "MWFFileView") Then
+                        If Not Opened.ContainsKey(frm) Then Opened.Add(frm, Now)
+                        If (Now - Opened(frm)).TotalSeconds < 1 Then Continue For
                     End If
                     Seen.Add(frm, Now)
                     Dim Answer As Object = If(Shown.Count < Answers.Length, Answers(Shown.Count), "OK")

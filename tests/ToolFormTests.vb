@@ -24,6 +24,20 @@ Public Class ToolFormTests
         r.txtOld.Text = "*b"
         Shown = Answering(Sub() r.cmdGo.PerformClick())
         Assert.Contains("Wildcard cannot be first or last", Shown.Single)
+        File.WriteAllText(Path.Combine(cPaths.GetIncludePath, "c.inc"), "<b>a</b> <b>c</b>")
+        r.txtOld.Text = "<b>*</b>"
+        r.txtNew.Text = ""
+        r.cmdFindOnly.PerformClick()
+        Assert.Equal("Found data in 1 files", r.lblStatus.Text)
+        ' A replacement without a wildcard replaces the whole match; one in the replacement alone
+        ' is plain text.
+        r.txtNew.Text = "B"
+        r.cmdGo.PerformClick()
+        Assert.Equal("B B", ReadOut(p, "Includes/c.inc"))
+        r.txtOld.Text = "Bye"
+        r.txtNew.Text = "So*"
+        r.cmdGo.PerformClick()
+        Assert.Equal("say So* there", ReadOut(p, "Includes/a.inc"))
         r.Dispose()
         f.Dispose()
     End Sub
