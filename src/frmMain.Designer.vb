@@ -47,4 +47,53 @@ Partial Class frmMain
     Public WithEvents _Label3_0 As System.Windows.Forms.Label
     Public WithEvents Label2 As System.Windows.Forms.Label
     Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents ListView1 As System.Windows.Forms.ListView
+    Public WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Public WithEvents cmdGenSelected As System.Windows.Forms.Button
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents tsbStatus As System.Windows.Forms.ToolStripStatusLabel
+    Public WithEvents cmdStopUpload As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Public WithEvents cmdStopCompile As System.Windows.Forms.Button
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Public WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Public WithEvents ListView2 As System.Windows.Forms.ListView
+    Public WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Public WithEvents Button1 As System.Windows.Forms.Button
+    Public WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents PictureBox3 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox4 As System.Windows.Forms.PictureBox
+    Friend WithEvents WhyFreeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UploadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UploadAsciiFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UploadBinaryFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchiveUnusedIncludeFilesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AddTextToSelectedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tspProgress As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents cmdApplyFilters As System.Windows.Forms.Button
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents AddTagsToSelectedTemplatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents txtTags As System.Windows.Forms.TextBox
+    Friend WithEvents cmbFilter As System.Windows.Forms.ComboBox
+    Friend WithEvents UploadImageToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DebugToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewLogFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckForBetaVersionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CheckForUpdateToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Public WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents QuickstartGuideToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Public WithEvents cmdPreviewInIE As System.Windows.Forms.Button
+    Friend WithEvents EditGlobalVariablesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class
