@@ -148,8 +148,6 @@ Partial Friend Class frmContentCreator
 
     Private Sub Filllist(CCNumber As Short)
         ListView1.Items.Clear()
-        Dim cc As Short
-        cc = cProject.SetCount("CC" & CCNumber & "_INCFILE")
         Dim i As Short
         Dim li As ListViewItem
         For i = 1 To cProject.SetCount("CC" & CCNumber & "_INCFILE")

@@ -1,5 +1,4 @@
 Imports Lorbeto
-Imports LorreNex
 
 Friend Class frmEditor
     Private Const Modulename As String = "frmEditor"

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports LorreNex
 Imports Lorbeto
 
 Partial Friend Class frmMain

@@ -87,7 +87,6 @@ Friend Class frmReplace
 
   Sub Go(ByVal WithReplace As Boolean)
     Dim sCode As String
-    Dim sl As String
     'Buffers
     Dim s As String, t As String, d As String
     Dim u As Integer
@@ -105,12 +104,6 @@ Friend Class frmReplace
     Dim sOldStr As String
     Dim sNewStr As String
     Dim sSearch As String
-
-    Dim i As Integer
-
-    Dim fs As Object
-    Dim ts As Object
-
 
     cSubs.BusyMouse()
 
@@ -198,8 +191,6 @@ Friend Class frmReplace
           'Now search for the right verb
           z = InStr(y + 1, sCode, sAsterRight, CompareMethod.Text)
 
-          'Only search for one match
-          i = Len(sAsterRight)
           If z > 0 Then
             'If we actually have the right verb...
             'then we're dealing with a match, and we can assume that y-z is our wildcarded word
