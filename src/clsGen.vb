@@ -290,12 +290,12 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         End If
     End Sub
     Public Function ReplaceIncludeFilenameVars(IncludeFilename As String) As String
-        Dim strIF2 As String
+        Dim NewFilename As String
 
-        strIF2 = IncludeFilename
+        NewFilename = IncludeFilename
 
         Dim st As Integer, term As Integer
-        Dim propx As String
+        Dim VarName As String
 
         st = InStr(IncludeFilename, "<")
         term = InStr(IncludeFilename, ">")
@@ -305,25 +305,25 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
             ' of the name. Only the name in the first <...> pair is resolved, and every copy of
             ' that pair is replaced. "menu_<lang>.inc" with lang = en gives "menu_en.inc"; an
             ' undeclared name gives "menu_.inc".
-            propx = IncludeFilename.Substring(st, term - (st + 1))
+            VarName = IncludeFilename.Substring(st, term - (st + 1))
 
-            If cVars.Contains(propx) Then
-                Dim Property2 As clsVar
-                Property2 = cVars(propx)
+            If cVars.Contains(VarName) Then
+                Dim Var As clsVar
+                Var = cVars(VarName)
 
-                strIF2 = Replace(IncludeFilename, "<" & propx & ">", Property2.Value, , , vbBinaryCompare)
+                NewFilename = Replace(IncludeFilename, "<" & VarName & ">", Var.Value, , , vbBinaryCompare)
             Else
-                strIF2 = Replace(IncludeFilename, "<" & propx & ">", "", , , vbBinaryCompare)
+                NewFilename = Replace(IncludeFilename, "<" & VarName & ">", "", , , vbBinaryCompare)
             End If
 
         End If
 
-        Return strIF2
+        Return NewFilename
     End Function
     Public Sub GenerateHTMLFile(InputFilename As String, ByRef SB As Text.StringBuilder, WebpageFilename As String, SuppressWarnings As Boolean)
         Try
             Dim IncFilePath As String = cPaths.GetIncludePath
-            Dim strTemplateData As String, strIncludeFile As String, strIncFile2 As String
+            Dim strTemplateData As String, strIncludeFile As String, IncludeName As String
 
             strTemplateData = Cache.ReadFileOrCache(InputFilename)
             ' The title is taken before the $ replacements so that $PAGETITLE uses it. An include
@@ -346,27 +346,27 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
                 ' This runs after the [var] declarations are extracted, because a condition only
                 ' tests whether its variable is declared, not its value. Replace swaps every
                 ' identical copy at once, and the search then restarts from the top.
-                Dim i0 As Integer = InStr(strTemplateData, "[includeif", vbTextCompare)
-                Dim fullI0 As String = "", s0 As String = "", s1 As String = "", s2 As String = ""
+                Dim IncludeIfPos As Integer = InStr(strTemplateData, "[includeif", vbTextCompare)
+                Dim IncludeIfDecl As String = "", VarName As String = "", FirstInc As String = "", SecondInc As String = ""
 
-                Do While i0 > 0
+                Do While IncludeIfPos > 0
                     ' A missing "]" gives a negative length and Mid throws. The catch ends the
                     ' loop, and the strip below removes what is left.
-                    fullI0 = Mid(strTemplateData, i0, InStr(i0, strTemplateData, "]", vbBinaryCompare) - i0 + 1)
-                    ExtractIncludeIf(fullI0, s0, s1, s2)
+                    IncludeIfDecl = Mid(strTemplateData, IncludeIfPos, InStr(IncludeIfPos, strTemplateData, "]", vbBinaryCompare) - IncludeIfPos + 1)
+                    ExtractIncludeIf(IncludeIfDecl, VarName, FirstInc, SecondInc)
 
-                    If cVars.Contains(s0) Then
-                        strTemplateData = Replace(strTemplateData, fullI0, "[include=" & s1 & "]", , , vbTextCompare)
-                    ElseIf s2 <> "" Then
-                        strTemplateData = Replace(strTemplateData, fullI0, "[include=" & s2 & "]", , , vbTextCompare)
+                    If cVars.Contains(VarName) Then
+                        strTemplateData = Replace(strTemplateData, IncludeIfDecl, "[include=" & FirstInc & "]", , , vbTextCompare)
+                    ElseIf SecondInc <> "" Then
+                        strTemplateData = Replace(strTemplateData, IncludeIfDecl, "[include=" & SecondInc & "]", , , vbTextCompare)
                     Else
-                        strTemplateData = Replace(strTemplateData, fullI0, "", , , vbTextCompare)
+                        strTemplateData = Replace(strTemplateData, IncludeIfDecl, "", , , vbTextCompare)
                     End If
 
                     ' Guards against Replace returning Nothing, so InStr and later string code get
                     ' "".
                     If strTemplateData = Nothing Then strTemplateData = ""
-                    i0 = InStr(strTemplateData, "[includeif", vbTextCompare)
+                    IncludeIfPos = InStr(strTemplateData, "[includeif", vbTextCompare)
                 Loop
             Catch ex As Exception
                 cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
@@ -413,16 +413,16 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
                 If strIncludeFile <> "" Then SB.Append(strIncludeFile)
 
                 If pos0 > 0 And pos1 > 0 Then
-                    strIncFile2 = Mid(strTemplateData, pos0, pos1 - pos0 + 1)
-                    strIncFile2 = Trim(strIncFile2)
-                    strIncFile2 = ReplaceIncludeFilenameVars(strIncFile2)
+                    IncludeName = Mid(strTemplateData, pos0, pos1 - pos0 + 1)
+                    IncludeName = Trim(IncludeName)
+                    IncludeName = ReplaceIncludeFilenameVars(IncludeName)
 
                     ' A colon means a drive-qualified path, which is used as it is. Anything else
                     ' is taken relative to the include folder.
-                    If InStr(strIncFile2, ":") > 0 Then
-                        strIncludeFile = strIncFile2
+                    If InStr(IncludeName, ":") > 0 Then
+                        strIncludeFile = IncludeName
                     Else
-                        strIncludeFile = IO.Path.Combine(IncFilePath, strIncFile2)
+                        strIncludeFile = IO.Path.Combine(IncFilePath, IncludeName)
                     End If
 
                     If cFile.FileExists(strIncludeFile) Then

@@ -58,7 +58,7 @@ Partial Friend Class frmContentCreator
                 cProject.AddToSet("TAGS", t)
             End If
         Next
-        Dim Inc1 As String = "", TemplateText As String = ""
+        Dim IncludeText As String = "", TemplateText As String = ""
         Dim incPath As String
         Dim templatePath As String
         Dim ext As String
@@ -82,13 +82,13 @@ Partial Friend Class frmContentCreator
         cFile.SaveTextFile(IO.Path.Combine(templatePath, txtPrefix.Text + Format(CInt(txtNumber.Text), "0000") & ".template"), TemplateText, False)
         cProject.sSet("Ext_" & txtPrefix.Text + Format(CInt(txtNumber.Text), "0000"), ext)
         '3. Load the template for the first include, rename that to be the new number, replace the include name and save it
-        cFile.LoadTextFile(IO.Path.Combine(incPath, txtSourceInclude.Text), Inc1, False)
-        ReplaceVars(Inc1)
-        cFile.SaveTextFile(IO.Path.Combine(incPath, Replace(txtSourceInclude.Text, "0000", Format(CInt(txtNumber.Text), "0000"))), Inc1, False)
+        cFile.LoadTextFile(IO.Path.Combine(incPath, txtSourceInclude.Text), IncludeText, False)
+        ReplaceVars(IncludeText)
+        cFile.SaveTextFile(IO.Path.Combine(incPath, Replace(txtSourceInclude.Text, "0000", Format(CInt(txtNumber.Text), "0000"))), IncludeText, False)
         '4. Load the template for the second include, rename that to be the new newstitles number.
-        cFile.LoadTextFile(IO.Path.Combine(incPath, txtSourceInclude2.Text), Inc1, False)
-        ReplaceVars(Inc1)
-        cFile.SaveTextFile(IO.Path.Combine(incPath, Replace(txtSourceInclude2.Text, "0000", Format(CInt(txtNumber.Text), "0000"))), Inc1, False)
+        cFile.LoadTextFile(IO.Path.Combine(incPath, txtSourceInclude2.Text), IncludeText, False)
+        ReplaceVars(IncludeText)
+        cFile.SaveTextFile(IO.Path.Combine(incPath, Replace(txtSourceInclude2.Text, "0000", Format(CInt(txtNumber.Text), "0000"))), IncludeText, False)
 
         MsgBox(IO.Path.Combine(templatePath, txtPrefix.Text + Format(CInt(txtNumber.Text), "0000") & ".template") & " generated")
         txtTitle.Text = ""
@@ -243,21 +243,21 @@ perr:
     ''' </summary>
     Private Function EditListItem(ByRef LI As ListViewItem) As Boolean
         EditListItem = False
-        Dim ns As New frmContentLineEdit
-        ns.txtIncludeFile.Text = LI.SubItems(0).Text
-        ns.txtOuterTemplate.Text = LI.SubItems(1).Text
-        ns.txtInnerTemplate.Text = LI.SubItems(2).Text
-        ns.txtTags.Text = LI.SubItems(3).Text
-        ns.txtCount.Text = LI.SubItems(4).Text
-        If ns.ShowDialog() = DialogResult.OK Then
-            LI.SubItems(0).Text = ns.txtIncludeFile.Text
-            LI.SubItems(1).Text = ns.txtOuterTemplate.Text
-            LI.SubItems(2).Text = ns.txtInnerTemplate.Text
-            LI.SubItems(3).Text = ns.txtTags.Text
-            LI.SubItems(4).Text = ns.txtCount.Text
+        Dim frm As New frmContentLineEdit
+        frm.txtIncludeFile.Text = LI.SubItems(0).Text
+        frm.txtOuterTemplate.Text = LI.SubItems(1).Text
+        frm.txtInnerTemplate.Text = LI.SubItems(2).Text
+        frm.txtTags.Text = LI.SubItems(3).Text
+        frm.txtCount.Text = LI.SubItems(4).Text
+        If frm.ShowDialog() = DialogResult.OK Then
+            LI.SubItems(0).Text = frm.txtIncludeFile.Text
+            LI.SubItems(1).Text = frm.txtOuterTemplate.Text
+            LI.SubItems(2).Text = frm.txtInnerTemplate.Text
+            LI.SubItems(3).Text = frm.txtTags.Text
+            LI.SubItems(4).Text = frm.txtCount.Text
             EditListItem = True
         End If
-        ns.Dispose()
+        frm.Dispose()
     End Function
 
     Private Sub cmdRemove_Click(sender As Object, e As EventArgs) Handles cmdRemove.Click

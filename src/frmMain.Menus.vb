@@ -153,7 +153,7 @@ ErrHand:
         Dim strSourceFile As String, strTargetFile As String
         Dim strDetailsFile As String, strIncludePath As String = cPaths.GetIncludePath
         Dim bLineBreaks As Boolean
-        Dim tmp1 As String
+        Dim FirstLine As String
 
         'Load the file that lists the templates we have to process
         cFile.LoadTextFile(IO.Path.Combine(cPaths.ProjectPath, _
@@ -166,14 +166,14 @@ ErrHand:
 
         'lets process the record in the file listing the template
         '  and the other template
-        Dim thing() As String = Split(d, vbLf)
-        tspProgress.Maximum = thing.Length
+        Dim Records() As String = Split(d, vbLf)
+        tspProgress.Maximum = Records.Length
         ' Each record is "output,template,details,linebreaks". The template comes from the project
         ' path and the output goes to the include path. Records with fewer than four fields are
         ' skipped.
-        For i = 0 To thing.Length - 1
+        For i = 0 To Records.Length - 1
             tspProgress.Value = i + 1
-            arr = Split(thing(i), ",")
+            arr = Split(Records(i), ",")
             If arr.Length > 3 Then
                 strSourceFile = IO.Path.Combine(strIncludePath, Trim(arr(0)))
                 strTargetFile = IO.Path.Combine(cPaths.ProjectPath, Trim(arr(1)))
@@ -205,31 +205,31 @@ ErrHand:
                 ' "2.1.5" gives "215".
                 If InStr(str, vbCr) > 0 Then
                     'Extract the url and file from the details file
-                    Dim arr1() As String = Split(str, vbCrLf)
-                    tmp1 = Trim(arr1(0))
-                    Dim arr11() As String = Split(tmp1, ".")
+                    Dim DetailLines() As String = Split(str, vbCrLf)
+                    FirstLine = Trim(DetailLines(0))
+                    Dim VersionParts() As String = Split(FirstLine, ".")
 
-                    AppMajor = arr11(0)
-                    If UBound(arr11) > 0 Then
-                        AppMinor = arr11(1)
+                    AppMajor = VersionParts(0)
+                    If UBound(VersionParts) > 0 Then
+                        AppMinor = VersionParts(1)
                     Else
                         AppMinor = 0
                     End If
-                    If UBound(arr11) > 1 Then
-                        AppRev = arr11(2)
+                    If UBound(VersionParts) > 1 Then
+                        AppRev = VersionParts(2)
                     Else
                         AppRev = 0
                     End If
-                    If UBound(arr11) > 2 Then
-                        AppBuild = arr11(3)
+                    If UBound(VersionParts) > 2 Then
+                        AppBuild = VersionParts(3)
                     Else
                         AppBuild = 0
                     End If
-                    s = Trim(arr1(1))
-                    s = Replace(s, "@@@", Replace(tmp1, ".", ""))
+                    s = Trim(DetailLines(1))
+                    s = Replace(s, "@@@", Replace(FirstLine, ".", ""))
                 Else
                     ' A single line has no version, so none is kept from the record before.
-                    tmp1 = str
+                    FirstLine = str
                     s = ""
                     AppMajor = "" : AppMinor = "" : AppRev = "" : AppBuild = ""
                 End If
@@ -239,7 +239,7 @@ ErrHand:
                 ' Every replacement is case-insensitive and covers all occurrences. $DETAILS goes
                 ' in last, so tag-like text inside the details stays literal.
                 strOutput = Replace(strOutput, "$DATE", Format(fd, "MMM dd, yyyy"), 1, -1, CompareMethod.Text)
-                strOutput = Replace(strOutput, "$FILE", Trim(tmp1), 1, -1, CompareMethod.Text)
+                strOutput = Replace(strOutput, "$FILE", Trim(FirstLine), 1, -1, CompareMethod.Text)
                 strOutput = Replace(strOutput, "$DAY", Format(fd, "dd"), 1, -1, CompareMethod.Text)
                 strOutput = Replace(strOutput, "$MONTH", Format(fd, "MM"), 1, -1, CompareMethod.Text)
                 strOutput = Replace(strOutput, "$YEAR", Format(fd, "yyyy"), 1, -1, CompareMethod.Text)

@@ -169,81 +169,81 @@ Partial Friend Class frmMain
         Dim sInner(iNewsSources + 1) As String
         Dim sTagsIn(iNewsSources + 1) As String
         Dim iCounts(iNewsSources + 1) As Integer
-        Dim sNewss(iNewsSources + 1) As String
-        Dim sNewss2(iNewsSources + 1) As String
-        Dim sNewsCode3(iNewsSources + 1) As String
-        Dim sIncPath2 As String
+        Dim sNewsEntry(iNewsSources + 1) As String
+        Dim sNewsList(iNewsSources + 1) As String
+        Dim sIncFiles(iNewsSources + 1) As String
+        Dim sCreatorPath As String
 
-        sIncPath2 = System.IO.Path.Combine(cPaths.ProjectPath, "ContentCreator")
+        sCreatorPath = System.IO.Path.Combine(cPaths.ProjectPath, "ContentCreator")
 
 		For iTemp = 1 To iNewsSources
-			sNewsCode3(iTemp) = cProject.sGet("CC" & CCNumber & "_INCFILE_" & iTemp, "")
+			sIncFiles(iTemp) = cProject.sGet("CC" & CCNumber & "_INCFILE_" & iTemp, "")
             sTagsIn(iTemp) = cProject.sGet("CC" & CCNumber & "_TAGS_" & iTemp, "")
             iCounts(iTemp) = cProject.sGet("CC" & CCNumber & "_COUNT_" & iTemp, "")
-            clsShared.cFile.LoadTextFile(System.IO.Path.Combine(sIncPath2, cProject.sGet("CC" & CCNumber & "_OUTER_" & iTemp, "")), sOuter(iTemp), False)
-            clsShared.cFile.LoadTextFile(System.IO.Path.Combine(sIncPath2, cProject.sGet("CC" & CCNumber & "_INNER_" & iTemp, "")), sInner(iTemp), False)
+            clsShared.cFile.LoadTextFile(System.IO.Path.Combine(sCreatorPath, cProject.sGet("CC" & CCNumber & "_OUTER_" & iTemp, "")), sOuter(iTemp), False)
+            clsShared.cFile.LoadTextFile(System.IO.Path.Combine(sCreatorPath, cProject.sGet("CC" & CCNumber & "_INNER_" & iTemp, "")), sInner(iTemp), False)
         Next
 
         tspProgress.Maximum = iNewsSources
-        Dim sTags2() As String
+        Dim sWantedTags() As String
         Dim iMaxNews As Short
-        For iTemp3 As Short = 1 To iNewsSources
-            tspProgress.Value = iTemp3
+        For iSource As Short = 1 To iNewsSources
+            tspProgress.Value = iSource
             ' A source with no inner template is skipped, and its include file is not written.
-            If sInner(iTemp3) = "" Then Continue For
-            sTags2 = Split(sTagsIn(iTemp3), ",")
+            If sInner(iSource) = "" Then Continue For
+            sWantedTags = Split(sTagsIn(iSource), ",")
 
             ' A count of -1 sets the limit to 0, so every matching item is listed. Otherwise the
             ' limit is Count minus the wanted number.
             ' For example, 10 items with a count of 3 give 7, so items 10, 9 and 8 (the newest)
             ' are taken. A count at or above the item total lists every item.
-            If iCounts(iTemp3) = -1 Then
+            If iCounts(iSource) = -1 Then
                 iMaxNews = 0
             Else
-                iMaxNews = colNewsItems.Count - iCounts(iTemp3)
+                iMaxNews = colNewsItems.Count - iCounts(iSource)
             End If
             For iTemp = colNewsItems.Count To 1 Step -1
                 ' Items are walked newest first, because the list is sorted ascending by date.
                 If Not (iTemp > iMaxNews) Then Exit For
                 cNewsItem = colNewsItems(iTemp)
-                Dim ftempxxxx As Boolean = True
+                Dim TagMatched As Boolean = True
                 ' An empty tag setting lets every item through.
-                If sTagsIn(iTemp3) <> "" Then
-                    ftempxxxx = False
-                    For tid As Short = 0 To UBound(sTags2)
+                If sTagsIn(iSource) <> "" Then
+                    TagMatched = False
+                    For iTag As Short = 0 To UBound(sWantedTags)
                         Dim sCurrentTag As String
-                        sCurrentTag = Trim(sTags2(tid))
+                        sCurrentTag = Trim(sWantedTags(iTag))
                         If sCurrentTag = "" Then Continue For
                         ' Tags match as a case-insensitive substring of the item's tag text, so a
                         ' short tag can match inside a longer one.
                         If InStr(1, colNewsItems(iTemp).strTags, sCurrentTag, vbTextCompare) > 0 Then
-                            ftempxxxx = True
+                            TagMatched = True
                             Exit For
                         End If
                     Next
                     ' A non-matching item lowers the limit by one, widening the window by one
                     ' older item, so the wanted number of tagged items is still sought. With no
                     ' limit this drops below 0, and every remaining item still passes.
-                    If ftempxxxx = False Then iMaxNews -= 1
+                    If TagMatched = False Then iMaxNews -= 1
                 End If
 
-                If ftempxxxx = True Then
-                    sNewss(iTemp3) = Replace(sInner(iTemp3), "$NewsNum$", Format(cNewsItem.iNum, "0000"), , , CompareMethod.Binary)
-                    sNewss(iTemp3) = Replace(sNewss(iTemp3), "$NewsTitle$", cNewsItem.Title, , , CompareMethod.Binary)
-                    sNewss(iTemp3) = Replace(sNewss(iTemp3), "$NewsDate$", cNewsItem.strDate, , , CompareMethod.Binary)
-                    sNewss(iTemp3) = Replace(sNewss(iTemp3), "$NewsStory$", cNewsItem.strStory, , , CompareMethod.Binary)
-                    sNewss(iTemp3) = Replace(sNewss(iTemp3), "$NewsLink$", clsShared.cFile.FileOnly(cNewsItem.Filename), , , CompareMethod.Binary)
-                    sNewss(iTemp3) = Replace(sNewss(iTemp3), "$NewsSummary$", cNewsItem.Summary(20) & " [...]", , , CompareMethod.Binary)
-                    sNewss(iTemp3) = Replace(sNewss(iTemp3), "$NewsTags$", cNewsItem.strTags, , , CompareMethod.Binary)
+                If TagMatched = True Then
+                    sNewsEntry(iSource) = Replace(sInner(iSource), "$NewsNum$", Format(cNewsItem.iNum, "0000"), , , CompareMethod.Binary)
+                    sNewsEntry(iSource) = Replace(sNewsEntry(iSource), "$NewsTitle$", cNewsItem.Title, , , CompareMethod.Binary)
+                    sNewsEntry(iSource) = Replace(sNewsEntry(iSource), "$NewsDate$", cNewsItem.strDate, , , CompareMethod.Binary)
+                    sNewsEntry(iSource) = Replace(sNewsEntry(iSource), "$NewsStory$", cNewsItem.strStory, , , CompareMethod.Binary)
+                    sNewsEntry(iSource) = Replace(sNewsEntry(iSource), "$NewsLink$", clsShared.cFile.FileOnly(cNewsItem.Filename), , , CompareMethod.Binary)
+                    sNewsEntry(iSource) = Replace(sNewsEntry(iSource), "$NewsSummary$", cNewsItem.Summary(20) & " [...]", , , CompareMethod.Binary)
+                    sNewsEntry(iSource) = Replace(sNewsEntry(iSource), "$NewsTags$", cNewsItem.strTags, , , CompareMethod.Binary)
                     ' Entries are appended newest first, and the joined text replaces $inner$ in
                     ' the outer template.
-                    sNewss2(iTemp3) &= sNewss(iTemp3)
+                    sNewsList(iSource) &= sNewsEntry(iSource)
                 End If
             Next
-            sOuter(iTemp3) = Replace(sOuter(iTemp3), "$inner$", sNewss2(iTemp3), , , CompareMethod.Binary)
+            sOuter(iSource) = Replace(sOuter(iSource), "$inner$", sNewsList(iSource), , , CompareMethod.Binary)
 
-            clsShared.cFile.WriteTextFile(System.IO.Path.Combine(sIncPath, sNewsCode3(iTemp3)), sOuter(iTemp3), False)
-            tsbStatus.Text = "Writing " & sNewsCode3(iTemp3)
+            clsShared.cFile.WriteTextFile(System.IO.Path.Combine(sIncPath, sIncFiles(iSource)), sOuter(iSource), False)
+            tsbStatus.Text = "Writing " & sIncFiles(iSource)
             Lorbeto.cDelay.RegularDoEvents()
 
         Next

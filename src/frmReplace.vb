@@ -95,7 +95,7 @@ Friend Class frmReplace
     Dim y As Integer
     Dim z As Integer
     Dim iCount As Integer
-    Dim sTemp As Boolean
+    Dim Found As Boolean
     Dim Files As New Collection
     Dim sAsterLeft As String
     Dim sAsterRight As String
@@ -128,7 +128,7 @@ Friend Class frmReplace
     ' Each pass handles Files(1) and then removes it, so the loop ends when the collection is
     ' empty.
     While Files.Count > 0
-      sTemp = False
+      Found = False
 
       ' Entries in Files are joined to the source path here, so they must be relative to it.
       d = cFile.AddSlashIfMissing(txtSourcePath.Text) & Files(1)
@@ -207,7 +207,7 @@ Friend Class frmReplace
             End If
 
             'Tell the world
-            sTemp = True
+            Found = True
 
           Else
             ' With no right part after this left part, no later left part can have one either, so
@@ -223,12 +223,12 @@ Friend Class frmReplace
         ' Plain search and replace also ignore case.
         If InStr(1, sCode, s, CompareMethod.Text) > 0 Then
           sCode = Replace(sCode, s, t, , , CompareMethod.Text)
-          sTemp = True
+          Found = True
         End If
       End If
 
       'Save it
-      If sTemp Then
+      If Found Then
         ' In test mode nothing is written, but the file is still counted and listed, so List shows
         ' the files that would change.
         If WithReplace Then

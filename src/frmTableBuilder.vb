@@ -35,21 +35,21 @@ Friend Class frmTableBuilder
     Private Sub BuildTableString()
         Dim strTableCreate As String
         Dim strTableFinish As String
-        Dim lngC As Short
-        Dim lngR As Short
+        Dim iCol As Short
+        Dim iRow As Short
 
         strTableCreate = "<table " & txtTableSettings.Text & ">" & vbCrLf
         ' A table built before, when the form is shown again, is not kept.
         TableString = ""
         ' Counts come from the read-only boxes the sliders fill, minimum 1. For 2 rows and 3
         ' columns this gives two tr blocks of three td cells each.
-        For lngR = 1 To CShort(Val(txtRows.Text))
+        For iRow = 1 To CShort(Val(txtRows.Text))
             TableString = TableString & "<tr>" & vbCrLf
-            For lngC = 1 To CShort(Val(txtCols.Text))
+            For iCol = 1 To CShort(Val(txtCols.Text))
                 TableString = TableString & "<td " & Trim(txtCellFormat.Text) & ">Cell</td>" & vbCrLf
-            Next lngC
+            Next iCol
             TableString = TableString & "</tr>" & vbCrLf
-        Next lngR
+        Next iRow
         strTableFinish = "</table>" & vbCrLf
 
         TableString = strTableCreate & TableString & strTableFinish
