@@ -632,7 +632,7 @@ L0:
 
     End Sub
 
-    Private Sub txtColour_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbColour.Click
+    Private Sub tsbColour_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbColour.Click
         Me.ColorDialog1.AllowFullOpen = True
         If ColorDialog1.ShowDialog() = DialogResult.OK Then
             Dim c As Color = ColorDialog1.Color
@@ -806,10 +806,6 @@ L0:
 
     Private Sub tsbMetaKey_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbMetaKey.Click
         FormatSelected(RichTextBox1, "<META name=" & clsShared.cText.AddQuotes("keywords") & " content=" & clsShared.cText.AddQuotes("") & ">", "")
-    End Sub
-
-    Private Sub tsbColour_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbColour.Click
-
     End Sub
 
     Private Sub tsbIL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbIL.Click

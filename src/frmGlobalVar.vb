@@ -28,7 +28,7 @@ Public Class frmGlobalVar
     ''' <summary>
     ''' Load runs once per form instance, so a hidden form shown again keeps its unsaved text.
     ''' </summary>
-    Private Sub frmVar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmGlobalVar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         TextBox1.Text = cGen.GlobalsToString
         TextBox1.Select(0, 0)

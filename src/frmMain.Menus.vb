@@ -267,7 +267,7 @@ ErrHand:
         Resume Next
     End Sub
 
-    Private Sub Listview1_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListView1.DoubleClick, ListView2.DoubleClick
+    Private Sub ListView1_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListView1.DoubleClick, ListView2.DoubleClick
         EditSelected()
     End Sub
 

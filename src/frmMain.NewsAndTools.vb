@@ -276,7 +276,7 @@ Partial Friend Class frmMain
 		ShowDesc()
 	End Sub
 
-    Private Sub lblStatus_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbStatus.Click
+    Private Sub tsbStatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbStatus.Click
 		CheckForUpdate(False, False)
 	End Sub
 

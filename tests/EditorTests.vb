@@ -12,7 +12,7 @@ Public Class EditorTests
 
     Private Shared Function EditTemplate(ByVal f As frmMain, ByVal Name As String) As frmEditor
         SelectItems(f, Name)
-        CallPrivate(f, "Listview1_DoubleClick", f.ListView1, EventArgs.Empty)
+        CallPrivate(f, "ListView1_DoubleClick", f.ListView1, EventArgs.Empty)
         Return colEditing(colEditing.Count)
     End Function
 
