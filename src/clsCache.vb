@@ -16,9 +16,7 @@ Friend Class clsCache
     End Sub
 
     Public Function Contains(ByVal FilePlusPath As String) As Boolean
-        Dim r As Boolean = ColData.Contains(FilePlusPath)
-
-        Return r
+        Return ColData.Contains(FilePlusPath)
     End Function
 
     Private Function AddToCache(ByVal Filename As String) As Boolean

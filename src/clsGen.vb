@@ -539,13 +539,10 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
 
         ' A per-template "Ext_" setting overrides the project's "Extension" setting, which
         ' defaults to ".html". For news.tpl the key is Ext_news.
-        CompiledExtension = cProject.sGet("Ext_" & cFile.FileWithoutExt(Filename), sExt)
-
-        Return CompiledExtension
+        Return cProject.sGet("Ext_" & cFile.FileWithoutExt(Filename), sExt)
     End Function
     Public Function CompiledFilename(TemplateFilename As String) As String
-        CompiledFilename = cGen.BuildWebFilename(TemplateFilename)
-        Return CompiledFilename
+        Return cGen.BuildWebFilename(TemplateFilename)
     End Function
 
     Public Sub ExtractIncludeIf(Decl As String, ByRef Varname As String, ByRef FirstInc As String, ByRef SecondInc As String)
@@ -571,11 +568,8 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         End If
     End Sub
     Public Sub LoadGlobals()
-        Dim strText As String
-
         'fill the global variables collection from the globals file
-        strText = GlobalFileContent()
-        StringToGlobals(strText)
+        StringToGlobals(GlobalFileContent())
     End Sub
     Public Sub StringToGlobals(strTemp As String)
         Dim v As clsVar
@@ -614,11 +608,8 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
 
     End Sub
     Public Sub SaveGlobals()
-        Dim strText As String
-
         'build a list of key,value pairs from the global variables collection
-        strText = GlobalsToString()
-        cFile.WriteFileSysEncoded(GlobalsFilename, strText)
+        cFile.WriteFileSysEncoded(GlobalsFilename, GlobalsToString())
     End Sub
     Private Function GlobalFileContent() As String
         Dim strText As String = ""

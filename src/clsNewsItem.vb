@@ -15,29 +15,29 @@ Friend Class clsNewsItem
     ''' </summary>
     Public Function Summary(ByVal NumWords As Short) As String
         Dim s As String = ""
-        Dim strTitle As String
+        Dim strText As String
         Dim i As Short
         Try
             Dim out As String = ""
             Dim tmp As String = ""
 
-            strTitle = strStory
+            strText = strStory
             ' Breaks become spaces before tags are stripped, so words on either side of a break
             ' stay apart.
-            clsShared.cHtml.MyReplace(strTitle, "<br>", " ", False)
-            clsShared.cHtml.MyReplace(strTitle, "<br />", " ", False)
-            clsShared.cHtml.StripHTML(strTitle)
+            clsShared.cHtml.MyReplace(strText, "<br>", " ", False)
+            clsShared.cHtml.MyReplace(strText, "<br />", " ", False)
+            clsShared.cHtml.StripHTML(strText)
 
             'replace any embedded double spaces with singles
 
-            While InStr(strTitle, "  ") > 0
-                strTitle = Replace(strTitle, "  ", " ")
+            While InStr(strText, "  ") > 0
+                strText = Replace(strText, "  ", " ")
             End While
 
             ' The Short counter overflows on stories longer than 32767 characters. The error is
             ' logged and "" is returned.
-            For Ptr As Short = 1 To Len(strTitle)
-                Dim ch As String = Mid(strTitle, Ptr, 1)
+            For Ptr As Short = 1 To Len(strText)
+                Dim ch As String = Mid(strText, Ptr, 1)
 
                 If ch = " " Then
                     'end of word

@@ -6,8 +6,6 @@ Public Class clsPaths
     Public Function ProjectPath() As String
         Dim sTmp As String
 
-        Dim s As String = ""
-
         ' With no project loaded, all folders resolve under Datapath instead.
         If Not ProjectLoaded Then
             sTmp = Datapath
@@ -15,8 +13,7 @@ Public Class clsPaths
             sTmp = clsShared.cFile.PathOnly(ProjectFile)
         End If
 
-        s = sTmp
-        Return s
+        Return sTmp
     End Function
 
     Public Function GetTemplatePath() As String

@@ -457,10 +457,10 @@ Partial Friend Class frmMain
                     If PostGenerateList.Count > 0 Then
                         For Each item In PostGenerateList
                             ' Names not found in the list are logged and skipped, not selected.
-                            If ListView1.Items.ContainsKey(CStr(item)) Then
-                                ListView1.Items.Item(CStr(item)).Selected = True
+                            If ListView1.Items.ContainsKey(item) Then
+                                ListView1.Items.Item(item).Selected = True
                             Else
-                                clsShared.cLog.AddAction(CStr(item) & " not recognised in /GEN command line.", "", "")
+                                clsShared.cLog.AddAction(item & " not recognised in /GEN command line.", "", "")
                             End If
                         Next item
                     End If

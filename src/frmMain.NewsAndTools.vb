@@ -253,11 +253,9 @@ Partial Friend Class frmMain
 
     Private Function ExtractPageTitle(ByVal CompiledFilename As String) As String
 		Dim sFileContents As String = ""
-		Dim sTitle As String
 
 		clsShared.cFile.LoadTextFile(CompiledFilename, sFileContents, False)
-        sTitle = clsShared.cHtml.ExtractBetweenTags(sFileContents, "<TITLE>", "</TITLE>")
-		Return sTitle
+        Return clsShared.cHtml.ExtractBetweenTags(sFileContents, "<TITLE>", "</TITLE>")
 	End Function
 
     Private Function ExtractTags(ByVal TemplateFilename As String) As String

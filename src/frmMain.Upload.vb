@@ -47,11 +47,6 @@ Partial Friend Class frmMain
             Return
         End If
 
-        If sFTPLogin = "" Or sFTPPassword = "" Or sFTPPath = "" Or sBaseURL = "" Then
-            MsgBox("Please specify your FTP configuration on the settings form")
-            Return
-        End If
-
 
         ' Only the stop button stays enabled until FinishedTask runs at the end.
         DisableControls()
@@ -187,9 +182,6 @@ TRYAGAIN:
             cSubs.NormalMouse()
 
             MsgBox("Error!" & vbCrLf & FTPobj.MessageString)
-
-        Finally
-
         End Try
 
         ' Reached on every path after the handlers were added, including after the Catch.

@@ -76,13 +76,10 @@ Friend Class frmReplace
   Private Sub frmReplace_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) _
       Handles Me.FormClosing
 
-    Dim Cancel As Boolean = eventArgs.Cancel
-    Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
-    ' Settings are only saved when the user closes the form. Cancel is written back unchanged.
-    If UnloadMode = System.Windows.Forms.CloseReason.UserClosing Then
+    ' Settings are only saved when the user closes the form.
+    If eventArgs.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
       SaveFormSettings()
     End If
-    eventArgs.Cancel = Cancel
   End Sub
 
   Sub Go(ByVal WithReplace As Boolean)

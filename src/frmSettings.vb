@@ -75,17 +75,13 @@ Friend Class frmSettings
 	End Sub
 
 	Private Sub frmSettings_FormClosing(ByVal eventSender As Object, ByVal eventArgs As FormClosingEventArgs) Handles MyBase.FormClosing
-		Dim Cancel As Boolean = eventArgs.Cancel
-		Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
-		
 		' Under Mono, hiding the dialog after OK also arrives here as a user close; only a close of
 		' the visible window counts as a cancel.
-		If UnloadMode = System.Windows.Forms.CloseReason.UserClosing And Me.Visible Then
+		If eventArgs.CloseReason = System.Windows.Forms.CloseReason.UserClosing And Me.Visible Then
 			Cancelled = True
 			Me.Hide()
 			System.Windows.Forms.Application.DoEvents()
 		End If
-		eventArgs.Cancel = Cancel
 	End Sub
 
 #End Region
