@@ -52,7 +52,7 @@ Public Class clsGen
         Dim end0 As Integer, end1 As Integer, title As Integer
 
         ' Any error is logged, and execution resumes at the next statement.
-        On Error GoTo L0
+        On Error GoTo ErrHand
 
         Dim HasChanged As Boolean
         Const cTitle As String = " title='"
@@ -100,7 +100,7 @@ Public Class clsGen
 
         Exit Sub
 
-L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
+ErrHand:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub
     Public Sub AddImageAlt(Filename As String)
@@ -110,7 +110,7 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         Dim ins As Integer, elem As Integer
         Dim st0 As Integer, st1 As Integer, end0 As Integer, alt As Integer
 
-        On Error GoTo L0
+        On Error GoTo ErrHand
         Dim HasChanged As Boolean
         Const cAlt As String = " alt='"
 
@@ -166,7 +166,7 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
 
         Exit Sub
 
-L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
+ErrHand:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub
 
@@ -509,7 +509,7 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         End Try
     End Sub
     Public Function BuildWebFilename(TemplateFilename As String) As String
-        On Error GoTo L0
+        On Error GoTo ErrHand
 
         Dim strWebFilename As String = "", sExt As String
 
@@ -526,7 +526,7 @@ L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
 
         Return strWebFilename
 
-L0:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
+ErrHand:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Function
     Public Function CompiledExtension(Filename As String) As String

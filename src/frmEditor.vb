@@ -80,7 +80,7 @@ Friend Class frmEditor
         'CSS files will be referenced in relative form with forward slashes, starting with /
         'will use single quotes as markers. Double-click will use this path with slashes switched to backslashes
         'We will colour the whole of this as a link, including the single quotes
-        On Error GoTo L0
+        On Error GoTo ErrHand
 
         If InStr(1, TB.Text, ".css", CompareMethod.Text) = 0 Then Exit Sub 'no links
 
@@ -106,14 +106,14 @@ Friend Class frmEditor
 
         TB.Select(0, 0)
         Exit Sub
-L0:
+ErrHand:
         clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
 
     End Sub
 
     Public Sub MarkLinks(ByRef TB As RichTextBox)
-        On Error GoTo L0
+        On Error GoTo ErrHand
 
         If InStr(1, TB.Text, "<a href", CompareMethod.Text) = 0 Then Exit Sub 'no links
 
@@ -160,7 +160,7 @@ L0:
             MsgBox("Warning - one or more HREF tags have not been closed with a matching '</a>'")
         End If
         Exit Sub
-L0:
+ErrHand:
         clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
 
@@ -175,7 +175,7 @@ L0:
     End Sub
 
     Private Sub MarkFonts(ByRef TB As RichTextBox)
-        On Error GoTo L5
+        On Error GoTo ErrHand
 
         If InStr(1, TB.Text, "<font", CompareMethod.Text) = 0 Then Exit Sub
 
@@ -257,7 +257,7 @@ L0:
 
         TB.Select(0, 0)
         Exit Sub
-L5:
+ErrHand:
         clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
 
@@ -268,7 +268,7 @@ L5:
     End Sub
 
     Public Sub MarkFormatting(ByRef TB As RichTextBox, ByVal StartTag As String, ByVal EndTag As String, ByVal Colour As Color, ByVal AsBold As Boolean, ByVal AsItalic As Boolean, Optional ByVal IncludingTags As Boolean = False)
-        On Error GoTo L0
+        On Error GoTo ErrHand
 
         If InStr(TB.Text, StartTag, CompareMethod.Text) = 0 Then Exit Sub
 
@@ -309,7 +309,7 @@ L5:
         TB.Select(0, 0)
         cDelay.RegularDoEvents()
         Exit Sub
-L0:
+ErrHand:
         clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub
@@ -327,7 +327,7 @@ L0:
     End Sub
 
     Private Sub PickInclude()
-        On Error GoTo L0
+        On Error GoTo ErrHand
 
         Dim FS As New frmFileSelect(clsShared.cLog)
         FS.Filepattern = "*.inc"
@@ -351,7 +351,7 @@ L0:
         End If
         FS = Nothing
         Exit Sub
-L0:
+ErrHand:
         clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub
@@ -609,7 +609,7 @@ L0:
     End Sub
 
     Public Function CountTag(ByRef TB As RichTextBox, ByVal sTag As String) As Integer
-        On Error GoTo L0
+        On Error GoTo ErrHand
         ' This counts case-insensitive prefixes, so "<p" also counts any tag starting with p. Each
         ' search restarts one character after the last hit. The result is 0 when sTag is absent.
         If InStr(1, TB.Text, sTag, CompareMethod.Text) = 0 Then Exit Function
@@ -623,7 +623,7 @@ L0:
             End If
         Loop Until newloc = 0
         Exit Function
-L0:
+ErrHand:
         clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Function
@@ -837,7 +837,7 @@ L0:
     End Sub
 
     Private Sub Find_DoFind(ByVal NewSearchString As String, ByVal IsCaseSensitive As Boolean) Handles Find.DoFind
-        On Error GoTo L0
+        On Error GoTo ErrHand
 
         ' A new search text or case mode resets the dialog's controls. SearchLoc is kept, so the
         ' new search continues from the last match.
@@ -848,7 +848,7 @@ L0:
         CaseSensitive = IsCaseSensitive
         FindNext()
         Exit Sub
-L0:
+ErrHand:
         clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub
@@ -865,7 +865,7 @@ L0:
     End Sub
 
     Private Sub FindNext()
-        On Error GoTo L0
+        On Error GoTo ErrHand
         'First time, start from the top - pick a search string
         If SearchString = "" Then
             ShowFind()
@@ -884,13 +884,13 @@ L0:
             If SearchLoc > 0 Then RichTextBox1.Select(SearchLoc - 1, SearchString.Length)
         End If
         Exit Sub
-L0:
+ErrHand:
         clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub
 
     Private Sub FindPrevious()
-        On Error GoTo L0
+        On Error GoTo ErrHand
         If SearchString <> "" Then
             Dim Thetext As String
             Thetext = RichTextBox1.Text
@@ -910,7 +910,7 @@ L0:
             End If
         End If
         Exit Sub
-L0:
+ErrHand:
         clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub
@@ -935,7 +935,7 @@ L0:
     End Sub
 
     Private Sub Find_DoReplace(ByVal SearchString As String, ByVal ReplaceWith As String, ByVal Sensitive As Boolean) Handles Find.DoReplace
-        On Error GoTo L0
+        On Error GoTo ErrHand
         ' After ReplaceAt the replacement is selected, so the search starts after the selection
         ' and does not match it again. With nothing selected it starts at the caret.
         Dim SearchLoc As Integer = RichTextBox1.SelectionStart + RichTextBox1.SelectionLength
@@ -961,14 +961,14 @@ L0:
             End If
         End If
         Exit Sub
-L0:
+ErrHand:
         clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub
 
     Private Sub Find_DoReplaceAll(ByVal SearchString As String, ByVal ReplaceWith As String, ByVal Sensitive As Boolean) Handles Find.DoReplaceAll
         'Ignore update markup for now until the end - update markup is slow when we have a lot of matches.
-        On Error GoTo L0
+        On Error GoTo ErrHand
         ' When the two strings are equal, the text would not change, so the method exits before
         ' touching it.
         If Sensitive And SearchString = ReplaceWith Then Exit Sub
@@ -1004,7 +1004,7 @@ L0:
         Loop
         RichTextBox1.Select(0, 0)
         Exit Sub
-L0:
+ErrHand:
         clsShared.cLog.AddAction(Err, System.Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub

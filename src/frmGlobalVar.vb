@@ -49,7 +49,7 @@ Public Class frmGlobalVar
     ''' </summary>
     Private Sub Save()
         cGen.StringToGlobals(TextBox1.Text)
-        modGlobals.cGen.SaveGlobals()
+        cGen.SaveGlobals()
     End Sub
 
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click

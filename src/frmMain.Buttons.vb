@@ -277,7 +277,7 @@ Partial Friend Class frmMain
             Else
                 HeadIdx = InStr(1, IncFileString, "</title>", CompareMethod.Text)
                 If HeadIdx > 0 Then
-                    'Appends the Meta keti after </title>
+                    'Appends the keywords Meta tag after </title>
                     IncFileString = Microsoft.VisualBasic.Left(IncFileString, HeadIdx + 7) & vbCrLf & vbCrLf & "    " & "<META name=" & Chr(34) & "keywords" & Chr(34) & " content=" & Chr(34) & txtSuggested.Text & Chr(34) & ">" & vbCrLf & Mid(IncFileString, HeadIdx + 8)
                 Else
                     HeadIdx = InStr(1, IncFileString, "</head>", CompareMethod.Text)

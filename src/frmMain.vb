@@ -48,7 +48,7 @@ Partial Class frmMain
     Dim SuppressChange           As Boolean
 
 
-    Dim UploadError              As Boolean 'account for no project when attempting upload/upload durring update
+    Dim UploadError              As Boolean 'account for no project when attempting upload/upload during update
 
     ''' <summary>
     ''' A class-level Dim is Private, and these flags start as False until set.
