@@ -387,8 +387,6 @@ ErrHand:
             e.Cancel = True
             ExitForm()
         End If
-        Exit Sub
-
     End Sub
 
 
