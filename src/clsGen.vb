@@ -100,7 +100,7 @@ Public Class clsGen
 
         Exit Sub
 
-ErrHand:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
+ErrHand: cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub
     Public Sub AddImageAlt(Filename As String)
@@ -166,7 +166,7 @@ ErrHand:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
 
         Exit Sub
 
-ErrHand:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
+ErrHand: cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Sub
 
@@ -526,7 +526,7 @@ ErrHand:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
 
         Return strWebFilename
 
-ErrHand:     cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
+ErrHand: cLog.AddAction(Err, Reflection.MethodBase.GetCurrentMethod)
         Resume Next
     End Function
     Public Function CompiledExtension(Filename As String) As String
